@@ -88,7 +88,7 @@ Partial Public Class frmWelcome
     Private Sub frmWelcome_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = Me.AppNameForUser & "へようこそ！"
         lblAppName.Text = Me.AppNameForUser
-        pboxAppName.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\" & Me.AppName & ".ico")
+        pboxAppName.Image = System.Drawing.Image.FromFile((Application.StartupPath & "\" & Me.AppName & ".ico").Replace("\"c, IO.Path.DirectorySeparatorChar))
         Trial = False
         LicenceAgree = False
     End Sub

@@ -122,11 +122,11 @@ Public Class frmMain
                 ' runs before the bitmap is loaded.
                 Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
                 Try
-                    FrameBmp = New Bitmap(FrameFolder & "\" & FrameFile)
+                    FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
                 Catch
                     MsgBox("以前のフレームファイル： " & FrameFolder & "\" & FrameFile & " が見つかりません！", MsgBoxStyle.Critical, AppName)
                     FrameFile = "frmレインボー.png"
-                    FrameBmp = New Bitmap(Application.StartupPath & "\frames\" & FrameFile)
+                    FrameBmp = New Bitmap((Application.StartupPath & "\frames\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
                 End Try
                 FrameBmp.MakeTransparent(FrInTC)
                 FrameBmpW = FrameBmp.Width
@@ -461,7 +461,7 @@ mext:
         If Frame = "Frame" Then
             If FrRandom = True Then Call SelectRandomFrame()
             Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
-            FrameBmp = New Bitmap(FrameFolder & "\" & FrameFile)
+            FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
             FrameBmp.MakeTransparent(FrInTC)
             FrameBmpW = FrameBmp.Width
             FrameBmpH = FrameBmp.Height
@@ -536,7 +536,7 @@ mext:
                 End If
                 If FrRandom = True Then Call SelectRandomFrame()
                 Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
-                FrameBmp = New Bitmap(FrameFolder & "\" & FrameFile)
+                FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
                 FrameBmp.MakeTransparent(FrInTC)
                 FrameBmpW = FrameBmp.Width
                 FrameBmpH = FrameBmp.Height
@@ -576,7 +576,7 @@ mext:
         Dim w, h As Integer
         Dim pi, pi2 As Point
         Try
-            bmps = New Bitmap(FrameFileName)
+            bmps = New Bitmap(FrameFileName.Replace("\"c, IO.Path.DirectorySeparatorChar))
         Catch
             pi.X = 0 : pi.Y = 0 : pi2.X = 200 : pi2.Y = 200
             Exit Sub
@@ -684,7 +684,7 @@ mext:
                     If Frame = "Frame" Then
                         If FrRandom = True Then Call SelectRandomFrame()
                         Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
-                        FrameBmp = New Bitmap(FrameFolder & "\" & FrameFile)
+                        FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
                         FrameBmp.MakeTransparent(FrInTC)
                         FrameBmpW = FrameBmp.Width
                         FrameBmpH = FrameBmp.Height
@@ -792,7 +792,7 @@ mext:
                             If Frame = "Frame" Then
                                 If FrRandom = True Then Call SelectRandomFrame()
                                 Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
-                                FrameBmp = New Bitmap(FrameFolder & "\" & FrameFile)
+                                FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
                                 FrameBmp.MakeTransparent(FrInTC)
                                 FrameBmpW = FrameBmp.Width
                                 FrameBmpH = FrameBmp.Height
@@ -1031,7 +1031,7 @@ mext:
             If Frame = "Frame" Then
                 If FrRandom = True Then Call SelectRandomFrame()
                 Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
-                FrameBmp = New Bitmap(FrameFolder & "\" & FrameFile)
+                FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
                 FrameBmp.MakeTransparent(FrInTC)
                 FrameBmpW = FrameBmp.Width
                 FrameBmpH = FrameBmp.Height
@@ -1083,9 +1083,9 @@ mext:
                 If Switch = True Then
                     ' The file is decoded on every paint and the bitmap is disposed at the end
                     ' of that paint.
-                    dImage = New System.Drawing.Bitmap(ImageFile)
+                    dImage = New System.Drawing.Bitmap(ImageFile.Replace("\"c, IO.Path.DirectorySeparatorChar))
                 Else
-                    dImage2 = New System.Drawing.Bitmap(ImageFile)
+                    dImage2 = New System.Drawing.Bitmap(ImageFile.Replace("\"c, IO.Path.DirectorySeparatorChar))
                 End If
 
                 origH = dImage.Height
@@ -1270,7 +1270,7 @@ mext:
                     Try
                         bg.DrawImage(dImage, L, T, FrInWidth, FrInHeight)
                     Catch
-                        dImage = New System.Drawing.Bitmap(ImageFile)
+                        dImage = New System.Drawing.Bitmap(ImageFile.Replace("\"c, IO.Path.DirectorySeparatorChar))
                         bg.DrawImage(dImage, L, T, FrInWidth, FrInHeight)
                     End Try
                     If FrameRef = True Then
@@ -1286,7 +1286,7 @@ mext:
                     Try
                         e.Graphics.DrawImage(dImage, 0, 0, newW, newH)
                     Catch
-                        dImage = New System.Drawing.Bitmap(ImageFile)
+                        dImage = New System.Drawing.Bitmap(ImageFile.Replace("\"c, IO.Path.DirectorySeparatorChar))
                         e.Graphics.DrawImage(dImage, 0, 0, newW, newH)
                     End Try
                     dImage.Dispose()

@@ -662,7 +662,7 @@ Public Class frmSetting
             msg = DirListBox1.Path
         End If
         ' Image.FromFile keeps the file locked until the image is disposed.
-        pboxFrame.Image = Image.FromFile(msg & "\" & CStr(lboxFrame.SelectedItem))
+        pboxFrame.Image = Image.FromFile((msg & "\" & CStr(lboxFrame.SelectedItem)).Replace("\"c, IO.Path.DirectorySeparatorChar))
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
