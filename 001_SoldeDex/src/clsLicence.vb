@@ -114,7 +114,7 @@ Public Class clsLicence
                     If CInt(Mid(TEND, 3, 2)) < 1 Or CInt(Mid(TEND, 3, 2)) > 12 Then GoTo ERR_PROC
                     If CInt(Mid(TEND, 5, 2)) < 1 Or CInt(Mid(TEND, 5, 2)) > 31 Then GoTo ERR_PROC
 
-                    StartDay = New Date(CInt("20" & Mid(TSTART, 1, 2)), CInt(Mid(TSTART, 3, 2)), CInt(Mid(TSTART, 5, 2)))
+                    StartDay = Today                                    '残りの日数は今日から数える
                     Tod = New Date(CInt("20" & Mid(TEND, 1, 2)), CInt(Mid(TEND, 3, 2)), CInt(Mid(TEND, 5, 2)))
 
                     Tod = Tod.AddDays(TrialDates)

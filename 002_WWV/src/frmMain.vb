@@ -220,6 +220,11 @@ Public Class frmMain
         Else
             iii = CInt(GetSetting("MelsaVel", "WWV", "EndFolderNum", EndFolderNum.ToString))
         End If
+        SkipWelcome = CBool(GetSetting("MelsaVel", "WWV", "SkipWelcome", "0"))
+        If SkipWelcome = False Then
+            Dim frmSt As New frmStart
+            frmSt.ShowDialog()
+        End If
         FolderFile = GetSetting("MelsaVel", "WWV", "FolderFile", "Folder.txt")
         i = 0
         Dim FolderFileNumber As Integer = FreeFile()
