@@ -11,6 +11,8 @@ Public Class DialogDriver
     Private WithEvents Ticker As New System.Windows.Forms.Timer With {.Interval = 100}
     ''' <summary>The text of each message box answered, in turn.</summary>
     Public Shared ReadOnly Messages As New List(Of String)
+    ''' <summary>The dialogs that no step took, closed at the deadline.</summary>
+    Public ReadOnly Unanswered As New List(Of String)
 
     Public Sub New(ParamArray answers() As Func(Of Form, Action))
         Messages.Clear()
@@ -29,7 +31,10 @@ Public Class DialogDriver
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
         If Application.OpenForms.Count = 0 Then Return
         Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-        If Now > Deadline Then top.Close() ' an unexpected dialog: closed, so the test fails on Pending
+        If Now > Deadline AndAlso top.Visible Then
+            Unanswered.Add(top.GetType().Name)
+            top.Close()
+        End If
         If steps.Count = 0 OrElse Not top.Visible Then Return
         Dim act As Action = steps.Peek()(top)
         If act Is Nothing Then Return

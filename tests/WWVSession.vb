@@ -1,0 +1,83 @@
+Imports System.IO
+Imports Tests.DialogDriver
+Imports WWV
+
+''' <summary>
+''' WWV started as frmMain.Main starts it, behind the trial that the welcome dialog's 試用 begins,
+''' with pictures and a folder file of the test's own. Closing the program ends its process, so
+''' a close is tried in a child run of this test program (RunChild), which that close ends.
+''' </summary>
+Public MustInherit Class WWVSession
+    Implements IDisposable
+
+    Protected Shared ReadOnly Pictures As String = Path.Combine(Path.GetTempPath(), "wwv-tests")
+    Protected Shared ReadOnly FolderFile As String = Path.Combine(Application.StartupPath, "folders", "Folder.txt")
+
+    Public Sub New()
+        If Environment.GetEnvironmentVariable("WWV_CHILD") = "1" Then Return
+        Clean()
+        Directory.CreateDirectory(Path.GetDirectoryName(FolderFile))
+        Directory.CreateDirectory(Pictures)
+        Using red As New Bitmap(40, 30), blue As New Bitmap(30, 30)
+            red.Save(Path.Combine(Pictures, "a.jpg"), Imaging.ImageFormat.Jpeg)
+            blue.Save(Path.Combine(Pictures, "b.png"), Imaging.ImageFormat.Png)
+        End Using
+        File.WriteAllText(Path.Combine(Pictures, "a.txt"), "赤い花" & vbCrLf)
+        File.WriteAllLines(FolderFile, {"'memo", "1," & Pictures})
+        SaveSetting("MelsaVel", "WWV", "ChngTimer", "1")
+    End Sub
+
+    Private Shared Sub Clean()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\MelsaVel", False)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\VB and VBA Program Settings\MelsaVel", False)
+        If Directory.Exists(Pictures) Then Directory.Delete(Pictures, True)
+        If Directory.Exists(Path.GetDirectoryName(FolderFile)) Then Directory.Delete(Path.GetDirectoryName(FolderFile), True)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Environment.GetEnvironmentVariable("WWV_CHILD") <> "1" Then Clean()
+    End Sub
+
+    ''' <summary>Starts frmMain; the first start's dialogs (試用, the trial notice) come before the steps given.</summary>
+    Protected Shared Function Start(firstStart As Boolean, ParamArray steps() As Func(Of Form, Action)) As frmMain
+        Dim answers As New List(Of Func(Of Form, Action))
+        answers.Add(If(firstStart, Click(Of SoldeDex.frmWelcome)("btnTrial"), Click(Of SoldeDex.frmTrial)("btnOK")))
+        answers.Add(Answer())
+        answers.AddRange(steps)
+        Dim main As New frmMain
+        Using driver As New DialogDriver(answers.ToArray())
+            main.Show()
+            Assert.Equal(0, driver.Pending)
+            Assert.Empty(driver.Unanswered)
+        End Using
+        Return main
+    End Function
+
+    ''' <summary>Runs the program's messages until done() holds, for ten seconds at most.</summary>
+    Protected Shared Sub WaitFor(done As Func(Of Boolean))
+        Dim limit As Date = Now.AddSeconds(10)
+        Do Until done() OrElse Now > limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(done())
+    End Sub
+
+    ''' <summary>Leaves the show without its close, which would end this process.</summary>
+    Protected Shared Sub Leave(main As frmMain)
+        main.ChangeTimer.Stop()
+        main.Dispose()
+    End Sub
+
+    ''' <summary>Runs the explicit test of that name in a child process, whose close ends it.</summary>
+    Protected Sub RunChild(testName As String)
+        Dim start As New ProcessStartInfo("mono", "Tests.exe -noColor -explicit only -method " & Me.GetType().FullName & "." & testName)
+        start.WorkingDirectory = Application.StartupPath
+        start.UseShellExecute = False
+        start.EnvironmentVariables("WWV_CHILD") = "1"
+        Using child As Process = Process.Start(start)
+            Assert.True(child.WaitForExit(60000))
+        End Using
+    End Sub
+
+End Class
