@@ -908,7 +908,7 @@ mext:
     Private Sub MenuItemHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemHelp.Click
         Dim ps As New ProcessStartInfo
         Dim p As System.Diagnostics.Process
-        ps.FileName = Application.StartupPath & "\WWV.chm"
+        ps.FileName = (Application.StartupPath & "\WWV.chm").Replace("\"c, IO.Path.DirectorySeparatorChar)
         ps.UseShellExecute = True
         p = System.Diagnostics.Process.Start(ps)
 

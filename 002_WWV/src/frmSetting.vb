@@ -666,7 +666,7 @@ Public Class frmSetting
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        System.Diagnostics.Process.Start(Application.StartupPath & "\" & "WWV.chm")
+        System.Diagnostics.Process.Start((Application.StartupPath & "\" & "WWV.chm").Replace("\"c, IO.Path.DirectorySeparatorChar))
     End Sub
 
     Private Sub pboxColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pboxColor.Click
