@@ -11,6 +11,7 @@ Public MustInherit Class WWVSession
     Implements IDisposable
 
     Protected Shared ReadOnly Pictures As String = Path.Combine(Path.GetTempPath(), "wwv-tests")
+    Protected Shared ReadOnly More As String = Path.Combine(Pictures, "more")
     Protected Shared ReadOnly FolderFile As String = Path.Combine(Application.StartupPath, "folders", "Folder.txt")
 
     Public Sub New()
@@ -18,12 +19,19 @@ Public MustInherit Class WWVSession
         Clean()
         Directory.CreateDirectory(Path.GetDirectoryName(FolderFile))
         Directory.CreateDirectory(Pictures)
-        Using red As New Bitmap(40, 30), blue As New Bitmap(30, 30)
-            red.Save(Path.Combine(Pictures, "a.jpg"), Imaging.ImageFormat.Jpeg)
-            blue.Save(Path.Combine(Pictures, "b.png"), Imaging.ImageFormat.Png)
+        Directory.CreateDirectory(More)
+        Using a As New Bitmap(40, 30), b As New Bitmap(30, 30), c As New Bitmap(20, 40), d As New Bitmap(50, 25)
+            a.Save(Path.Combine(Pictures, "a.jpg"), Imaging.ImageFormat.Jpeg)
+            b.Save(Path.Combine(Pictures, "b.png"), Imaging.ImageFormat.Png)
+            c.Save(Path.Combine(More, "c.gif"), Imaging.ImageFormat.Gif)
+            d.Save(Path.Combine(More, "d.bmp"), Imaging.ImageFormat.Bmp)
         End Using
         File.WriteAllText(Path.Combine(Pictures, "a.txt"), "赤い花" & vbCrLf)
-        File.WriteAllLines(FolderFile, {"'memo", "1," & Pictures})
+        File.WriteAllLines(FolderFile, {"'memo", "1," & Pictures, "1," & More})
+        ' What a new process would start with: the fields that no setting restores.
+        Finish = False : Ask = False : Pause = False : OldImage = False : Ending = False : Canceled = False
+        ReDim OldImageFile(6) : OldImageCountR = 0
+        JPG = False : BMP = False : PNG = False : GIF = False : ImageFile = ""
         SaveSetting("MelsaVel", "WWV", "ChngTimer", "1")
     End Sub
 
@@ -62,6 +70,22 @@ Public MustInherit Class WWVSession
         Loop
         Assert.True(done())
     End Sub
+
+    ''' <summary>Calls one of the show's own input handlers (OnKeyDown, OnMouseDown, ...), as Windows does.</summary>
+    Protected Shared Sub Raise(main As frmMain, handler As String, args As EventArgs)
+        main.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {args})
+    End Sub
+
+    Protected Shared Sub Press(main As frmMain, key As Keys)
+        Raise(main, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+
+    ''' <summary>The picture shown, by its file name.</summary>
+    Protected Shared ReadOnly Property Shown As String
+        Get
+            Return Path.GetFileName(ImageFile.Replace("\"c, "/"c))
+        End Get
+    End Property
 
     ''' <summary>Leaves the show without its close, which would end this process.</summary>
     Protected Shared Sub Leave(main As frmMain)

@@ -196,7 +196,7 @@ Public Class frmMain
                 SelectStick = Stick.Center
         End Select
         SelectTab = CInt(GetSetting("MelsaVel", "WWV", "SelectTab", "0"))
-        Replay = CBool(GetSetting("MelsaVel", "WWV", "RePlay", "1"))
+        Replay = CBool(GetSetting("MelsaVel", "WWV", "Replay", "1"))
         Fade = CBool(GetSetting("MelsaVel", "WWV", "Fade", "0"))
         ChngTimer = CInt(GetSetting("MelsaVel", "WWV", "ChngTimer", "10"))
         ' The interval is in seconds; zero or a negative value falls back to 10, which is
@@ -351,6 +351,7 @@ m:
                         Call PutMemo(ImageFile)
                         Call SaveOldImage(ImageFile)
                         Text = ImageFile
+                        Visible = True                  ' shown again if an empty step hid the window
                         Refresh()
                         First = False
                         GoTo mext
@@ -378,6 +379,8 @@ mext:
     ''' </summary>
     Private Sub SaveOldImage(ByVal ImageFile As String)
         Dim i As Integer
+        ' GetImageFile saves the picture it finds, so the caller's save of the same one is not repeated.
+        If ImageFile = OldImageFile(If(OldImageCountW < 0, 0, OldImageCountW + 1)) Then Exit Sub
         If OldImageCountW < 0 Then
             For i = UBound(OldImageFile) - 1 To 1 Step -1
                 OldImageFile(i) = OldImageFile(i - 1)
@@ -409,7 +412,6 @@ mext:
             ImageCount = 0
             JPG = False : BMP = False : PNG = False : GIF = False
             iii = 0
-            Call GetImageFile()
         End If
         ' Works out the current entry's path again. A disabled entry, or a path that differs
         ' from PicPath because iii was moved by Go Back or Go Next, forces a fresh folder
@@ -910,6 +912,8 @@ mext:
         Dim p As System.Diagnostics.Process
         ps.FileName = (Application.StartupPath & "\WWV.chm").Replace("\"c, IO.Path.DirectorySeparatorChar)
         ps.UseShellExecute = True
+        ' Mono's shell start does not reach the desktop's opener, so there the opener is named.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then ps.Arguments = """" & ps.FileName & """" : ps.FileName = "xdg-open"
         p = System.Diagnostics.Process.Start(ps)
 
     End Sub

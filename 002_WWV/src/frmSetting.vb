@@ -666,7 +666,9 @@ Public Class frmSetting
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        System.Diagnostics.Process.Start((Application.StartupPath & "\" & "WWV.chm").Replace("\"c, IO.Path.DirectorySeparatorChar))
+        Dim chm As String = (Application.StartupPath & "\" & "WWV.chm").Replace("\"c, IO.Path.DirectorySeparatorChar)
+        ' Mono's shell start does not reach the desktop's opener, so there the opener is named.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & chm & """") Else System.Diagnostics.Process.Start(chm)
     End Sub
 
     Private Sub pboxColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pboxColor.Click
