@@ -46,7 +46,7 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
             End Get
             Set(ByVal value As String)
                 Dim folder As New System.IO.DirectoryInfo(LocalPath(value))
-                _path = folder.FullName
+                _path = If(folder.Parent Is Nothing, folder.FullName, folder.FullName.TrimEnd(System.IO.Path.DirectorySeparatorChar))
                 Items.Clear()
                 Dim parent As System.IO.DirectoryInfo = folder
                 Do While parent IsNot Nothing

@@ -11,6 +11,7 @@ Public MustInherit Class WWVSession
     Implements IDisposable
 
     Protected Shared ReadOnly Pictures As String = Path.Combine(Path.GetTempPath(), "wwv-tests")
+    Private Shared ReadOnly Started As New List(Of frmMain)
     Protected Shared ReadOnly More As String = Path.Combine(Pictures, "more")
     Protected Shared ReadOnly FolderFile As String = Path.Combine(Application.StartupPath, "folders", "Folder.txt")
 
@@ -20,17 +21,17 @@ Public MustInherit Class WWVSession
         Directory.CreateDirectory(Path.GetDirectoryName(FolderFile))
         Directory.CreateDirectory(Pictures)
         Directory.CreateDirectory(More)
-        Using a As New Bitmap(40, 30), b As New Bitmap(30, 30), c As New Bitmap(20, 40), d As New Bitmap(50, 25)
+        Using a As New Bitmap(80, 60), b As New Bitmap(200, 100), c As New Bitmap(60, 120), d As New Bitmap(100, 50)
             a.Save(Path.Combine(Pictures, "a.jpg"), Imaging.ImageFormat.Jpeg)
             b.Save(Path.Combine(Pictures, "b.png"), Imaging.ImageFormat.Png)
             c.Save(Path.Combine(More, "c.gif"), Imaging.ImageFormat.Gif)
             d.Save(Path.Combine(More, "d.bmp"), Imaging.ImageFormat.Bmp)
         End Using
         File.WriteAllText(Path.Combine(Pictures, "a.txt"), "赤い花" & vbCrLf)
-        File.WriteAllLines(FolderFile, {"'memo", "1," & Pictures, "1," & More})
+        File.WriteAllLines(FolderFile, {"'memo", "1," & Pictures & vbTab & vbTab & "旅行", "1," & More})
         ' What a new process would start with: the fields that no setting restores.
         Finish = False : Ask = False : Pause = False : OldImage = False : Ending = False : Canceled = False
-        ReDim OldImageFile(6) : OldImageCountR = 0
+        ReDim OldImageFile(6) : OldImageCountR = 0 : ReDim FolderContent(3000)
         JPG = False : BMP = False : PNG = False : GIF = False : ImageFile = ""
         SaveSetting("MelsaVel", "WWV", "ChngTimer", "1")
     End Sub
@@ -43,7 +44,12 @@ Public MustInherit Class WWVSession
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Environment.GetEnvironmentVariable("WWV_CHILD") <> "1" Then Clean()
+        If Environment.GetEnvironmentVariable("WWV_CHILD") = "1" Then Return
+        For Each main In Started
+            Leave(main)
+        Next
+        Started.Clear()
+        Clean()
     End Sub
 
     ''' <summary>Starts frmMain; the first start's dialogs (試用, the trial notice) come before the steps given.</summary>
@@ -58,6 +64,8 @@ Public MustInherit Class WWVSession
             Assert.Equal(0, driver.Pending)
             Assert.Empty(driver.Unanswered)
         End Using
+        WaitFor(Function() main.Text.EndsWith(" %)") OrElse main.Text.EndsWith(" % )")) ' painted once
+        Started.Add(main)
         Return main
     End Function
 
@@ -72,7 +80,7 @@ Public MustInherit Class WWVSession
     End Sub
 
     ''' <summary>Calls one of the show's own input handlers (OnKeyDown, OnMouseDown, ...), as Windows does.</summary>
-    Protected Shared Sub Raise(main As frmMain, handler As String, args As EventArgs)
+    Protected Shared Sub Raise(main As Control, handler As String, args As EventArgs)
         main.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {args})
     End Sub
 

@@ -4,7 +4,7 @@
 set -u
 cd "$(dirname "$0")/.."
 dotnet build WWV.slnx -nologo -v q -clp:ErrorsOnly || exit 1
-out=$(cd tests/bin/Debug/net48 && PATH="$OLDPWD/tests/opener:$PATH" MONO_IOMAP=all mono Tests.exe -noColor 2>&1)
+out=$(cd tests/bin/Debug/net48 && PATH="$OLDPWD/tests/opener:$PATH" MONO_IOMAP=all timeout 900 mono Tests.exe -noColor 2>&1)
 echo "$out" | sed -n '/^=== TEST EXECUTION SUMMARY/q;p' | grep -v '^\s*at \|^$'
 summary=$(echo "$out" | grep -m1 'Tests  Total:') || { echo "no test summary"; exit 1; }
 echo "$summary"

@@ -1236,7 +1236,7 @@ mext:
                 ' The picture is drawn into the opening first and the frame on top, so the
                 ' frame's transparent inner colour shows the picture and its border covers any
                 ' overlap. The result is then drawn to the screen in one call.
-                If Frame = "Frame" Then
+                If Frame = "Frame" AndAlso FrameBmp IsNot Nothing Then   ' not before the settings have loaded the frame
                     If FrameRef = True Then
                         BackBmp = New Bitmap(newW, newH)
                     Else

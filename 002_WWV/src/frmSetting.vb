@@ -400,7 +400,9 @@ Public Class frmSetting
         dlg.Memo = Mid(buf, position + 2, Len(buf) - position - 1)
         dlg.ShowDialog()
         index = CheckedListBox1.SelectedIndex
+        Dim TC As Boolean = CheckedListBox1.GetItemChecked(index)
         CheckedListBox1.Items.Item(index) = FolderSelected & vbTab & vbTab & dlg.Memo
+        CheckedListBox1.SetItemChecked(index, TC)      ' replacing the item may clear its tick
 
         UpdateFile()
     End Sub
@@ -482,6 +484,7 @@ Public Class frmSetting
             lboxFolderFiles.Items.Insert(index, dlg.FileName)
             Rename(System.Windows.Forms.Application.StartupPath & "\" & "folders" & "\" & buf & ".txt", _
                 System.Windows.Forms.Application.StartupPath & "\" & "folders" & "\" & dlg.FileName & ".txt")
+            OldName = ""                                     ' the renamed file is read, and nothing is written back to the old name
             lboxFolderFiles.SelectedIndex = index
         End If
     End Sub
@@ -540,7 +543,7 @@ Public Class frmSetting
                 ' two-character prefix, "1," for checked and "0," for unchecked. For example,
                 ' "1,C:\Pics" adds "C:\Pics" checked.
                 If Mid(Msg, 1, 1) <> "" And Mid(Msg, 1, 1) = "'" Then
-                    tboxMemo.Text &= Mid(Msg, 2, Len(Msg) - 1) & vbCrLf
+                    tboxMemo.Text &= If(tboxMemo.Text = "", "", vbCrLf) & Mid(Msg, 2, Len(Msg) - 1)
                 ElseIf Mid(Msg, 1, 1) = "1" Or Mid(Msg, 1, 1) = "0" Then
                     If Mid(Msg, 1, 1) = "1" Then
                         CheckedListBox1.Items.Add(Mid(Msg, 3, Len(Msg) - 2), True)
@@ -597,7 +600,7 @@ Public Class frmSetting
                 Msg = LineInput(filenum)
 
                 If Mid(Msg, 1, 1) <> "" And Mid(Msg, 1, 1) = "'" Then
-                    tboxMemo.Text &= Mid(Msg, 2, Len(Msg) - 1) & vbCrLf
+                    tboxMemo.Text &= If(tboxMemo.Text = "", "", vbCrLf) & Mid(Msg, 2, Len(Msg) - 1)
                 Else
                     If Mid(Msg, 1, 1) = "1" Or Mid(Msg, 1, 1) = "0" Then
                         If Mid(Msg, 1, 1) = "1" Then

@@ -1,0 +1,167 @@
+Imports System.IO
+Imports Microsoft.VisualBasic.Compatibility.VB6
+Imports Tests.DialogDriver
+Imports WWV
+
+''' <summary>The settings: folder tab (W7), display tab (W8), frame tab and frame mode (W9), 終了 and キャンセル (W10), and what a close keeps (W11).</summary>
+Public Class SettingTests
+    Inherits WWVSession
+
+    Private Shared Function Setting(main As frmMain, ParamArray steps() As Func(Of Form, Action)) As DialogDriver
+        Dim driver As New DialogDriver(steps)
+        main.MenuItemSetting.PerformClick()
+        Assert.Equal(0, driver.Pending)
+        Return driver
+    End Function
+
+    Private Shared Function List(f As frmSetting) As String
+        Return String.Join("|", f.CheckedListBox1.Items.Cast(Of String)().Select(Function(item, i) If(f.CheckedListBox1.GetItemChecked(i), "1,", "0,") & item.Replace(Pictures, "P")))
+    End Function
+
+    <Fact>
+    Public Sub TheFolderTabRenamesEditsAndKeepsTheTrialLimits()
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Dim listed As String = Nothing
+        Dim memo As String = Nothing
+        Setting(main,
+            Click(Of frmSetting)("btnRegist", Sub(f)
+                                                  listed = List(f)
+                                                  memo = f.tboxMemo.Text
+                                              End Sub), Answer(),
+            Click(Of frmSetting)("btnAdd"), Answer(),
+            Click(Of frmSetting)("btnRename"), Click(Of frmRename)("btnOK", Sub(f) f.tboxFileName.Text = "renamed"),
+            Click(Of frmSetting)("btnEdit", Sub(f) f.CheckedListBox1.SelectedIndex = 0),
+            Click(Of frmFolder)("btnOK", Sub(f)
+                                              Assert.False(f.cboxSubFolder.Enabled)
+                                              f.tboxMemo.Text = "花"
+                                          End Sub),
+            Click(Of frmSetting)("btnOK")).Dispose()
+        ' During the trial only the first folder is read and a second file or folder is refused.
+        Assert.Equal("1,P" & vbTab & vbTab & "旅行", listed)
+        Assert.Equal("memo", memo)
+        Assert.Equal({"現在トライアル版のため、１つのフォルダファイルのみ設定できます。", "現在トライアル版のため、１つのフォルダのみ設定できます。"}, Messages)
+        Dim folders = Path.GetDirectoryName(FolderFile)
+        Assert.False(File.Exists(FolderFile))
+        Assert.Equal({"'memo", "1," & Pictures & vbTab & vbTab & "花"}, File.ReadAllLines(Path.Combine(folders, "renamed.txt")))
+        Assert.Equal("renamed.txt", Module1.FolderFile)
+        Leave(main)
+    End Sub
+
+    <Fact>
+    Public Sub TheFolderFileSkipsUntickedFoldersAndKeepsItsMemoLines()
+        File.WriteAllLines(FolderFile, {"'first", "'second", "0," & Pictures, "1," & More})
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Assert.Equal("d.bmp", Shown)
+        Assert.Equal("c.gif d.bmp d.bmp", String.Join(" ", {Keys.Enter, Keys.Enter, Keys.PageUp}.Select(Function(k)
+                                                                                                       Press(main, k)
+                                                                                                       Return Shown
+                                                                                                   End Function)))
+        Dim listed As String = Nothing
+        Dim memo As String = Nothing
+        Setting(main, Click(Of frmSetting)("btnCancel", Sub(f)
+                                                           listed = List(f)
+                                                           memo = f.tboxMemo.Text
+                                                       End Sub)).Dispose()
+        Assert.Equal("0,P", listed)
+        Assert.Equal("first" & vbCrLf & "second", memo)
+        Leave(main)
+    End Sub
+
+    <Fact>
+    Public Sub TheDisplayTabSetsIntervalEndSizeAndPlace()
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Setting(main, Click(Of frmSetting)("btnOK", Sub(f)
+                                                       f.numTimer.Text = "3"
+                                                       f.rbtnFinish.Checked = True
+                                                       f.rbtnOriginal.Checked = True
+                                                       f.rbtnLowerRight.Checked = True
+                                                   End Sub)).Dispose()
+        Assert.Equal(3000, main.ChangeTimer.Interval)
+        Assert.True(Finish)
+        ' At its own size in the lower right corner; the show is left before its end closes the program.
+        WaitFor(Function() main.Text.EndsWith("b.png ( 100 % )"))
+        Assert.Equal(New Size(200 + 8, 100 + 27), main.Size)
+        Assert.Equal(New Point(SystemInformation.WorkingArea.Width - main.Width, SystemInformation.WorkingArea.Height - main.Height), main.Location)
+        Leave(main)
+    End Sub
+
+    <Fact>
+    Public Sub FrameModeDrawsThePictureInsideTheFramesOpening()
+        ' A 100 x 80 frame: red outside, a blue opening from (20, 10) to (79, 69).
+        Dim frames = Path.Combine(Pictures, "frames")
+        Directory.CreateDirectory(frames)
+        Using frame As New Bitmap(100, 80), g = Graphics.FromImage(frame)
+            g.Clear(Color.Red)
+            g.FillRectangle(Brushes.Blue, 20, 10, 60, 60)
+            frame.Save(Path.Combine(frames, "frame.png"), Imaging.ImageFormat.Png)
+        End Using
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Dim preview As Image = Nothing
+        Setting(main, Click(Of frmSetting)("btnOK", Sub(f)
+                                                       f.rbtnFrame.Checked = True
+                                                       f.DirListBox1.Path = Pictures
+                                                       f.DirListBox1.SelectedItem = frames
+                                                       Raise(f.DirListBox1, "OnDoubleClick", EventArgs.Empty)
+                                                       f.lboxFrame.SelectedItem = "frame.png"
+                                                       preview = f.pboxFrame.Image
+                                                       f.rbtnAuto.Checked = True
+                                                   End Sub)).Dispose()
+        Assert.NotNull(preview)
+        Assert.Equal(FormBorderStyle.None, main.FormBorderStyle)
+        Assert.Equal(Color.Red.ToArgb(), FrOutTC.ToArgb())
+        Assert.Equal(Color.Blue.ToArgb(), FrInTC.ToArgb())
+        Assert.Equal(Color.Red.ToArgb(), main.TransparencyKey.ToArgb())
+        Assert.Equal({20, 10, 59, 59}, {FrLeft, FrTop, FrWidth, FrHeight})
+        ' b.png (200 x 100) is drawn within the opening, scaled to the picture: x 40 to 160, y 12.5 to 87.5.
+        WaitFor(Function() Shown = "b.png" AndAlso FrInWidth > 0)
+        main.Refresh()
+        Assert.InRange(L, 40, 41)
+        Assert.InRange(T, 12, 88)
+        Assert.InRange(L + FrInWidth, 41, 160)
+        Assert.InRange(T + FrInHeight, 13, 88)
+        Leave(main)
+    End Sub
+
+    <Fact(Explicit:=True)>
+    Public Sub ChildEndsFromTheSettings()
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Setting(main, Click(Of frmSetting)("btnEnd"))
+    End Sub
+
+    <Fact>
+    Public Sub SettingsEndClosesTheProgramAndCancelChangesNothing()
+        RunChild(NameOf(ChildEndsFromTheSettings))
+        Assert.Equal("Std", GetSetting("MelsaVel", "WWV", "Frame", ""))
+        Dim main = Start(False, Click(Of frmStart)("btnStart"))
+        Setting(main, Click(Of frmSetting)("btnCancel", Sub(f)
+                                                           f.numTimer.Text = "7"
+                                                           f.rbtnNone.Checked = True
+                                                       End Sub)).Dispose()
+        Assert.Equal(1000, main.ChangeTimer.Interval)
+        Assert.Equal("Std", Frame)
+        Assert.Equal(FormBorderStyle.Sizable, main.FormBorderStyle)
+        Leave(main)
+    End Sub
+
+    <Fact(Explicit:=True)>
+    Public Sub ChildResizesMovesAndCloses()
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Press(main, Keys.Up)
+        main.Location = New Point(123, 45)
+        main.menuGoNext.PerformClick()
+        Press(main, Keys.Escape)
+    End Sub
+
+    <Fact>
+    Public Sub TheNextStartRestoresSizePlaceAndFolder()
+        RunChild(NameOf(ChildResizesMovesAndCloses))
+        Dim width = CInt(GetSetting("MelsaVel", "WWV", "Width", "0"))
+        Assert.Equal(CInt(350 * 1.1), width)
+        Dim main = Start(False, Click(Of frmStart)("btnStart"))
+        Assert.Equal(width, main.Width)
+        Assert.Equal(New Point(123, 45), main.Location)
+        Assert.Equal("d.bmp", Shown)
+        Leave(main)
+    End Sub
+
+End Class
