@@ -91,6 +91,10 @@ Public Class ControlTests
         Assert.Equal("青い空", main.ToolTip1.GetToolTip(main))
         Assert.Equal("わくわくビュー" & vbCrLf & "Version 2.1.1", Messages(0))
         Assert.True(Trial)
+        ' オンラインサポート hands its page to the desktop's opener (tests/run.sh puts a stand-in on PATH).
+        main.menuSupport.PerformClick()
+        WaitFor(Function() File.Exists(Path.Combine(Pictures, "opened.txt")))
+        Assert.Equal("http://www.support.example/home.html", File.ReadAllText(Path.Combine(Pictures, "opened.txt")).Trim())
         Leave(main)
     End Sub
 

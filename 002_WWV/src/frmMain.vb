@@ -912,7 +912,7 @@ mext:
         Dim p As System.Diagnostics.Process
         ps.FileName = (Application.StartupPath & "\WWV.chm").Replace("\"c, IO.Path.DirectorySeparatorChar)
         ps.UseShellExecute = True
-        ' Mono's shell start does not reach the desktop's opener, so there the opener is named.
+        ' Mono's shell start does not reach the desktop's opener, so there the opener is named (also below).
         If Environment.OSVersion.Platform = PlatformID.Unix Then ps.Arguments = """" & ps.FileName & """" : ps.FileName = "xdg-open"
         p = System.Diagnostics.Process.Start(ps)
 
@@ -927,6 +927,7 @@ mext:
 
         ps.FileName = "http://www.support.example/home.html"
         ps.UseShellExecute = True
+        If Environment.OSVersion.Platform = PlatformID.Unix Then ps.Arguments = """" & ps.FileName & """" : ps.FileName = "xdg-open"
         pr = System.Diagnostics.Process.Start(ps)
     End Sub
 
