@@ -35,8 +35,8 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
         Friend Shared Function LocalPath(ByVal value As String) As String
             If System.IO.Path.DirectorySeparatorChar = "\"c Then Return value
             value = value.Replace("\"c, "/"c)
-            If Len(value) >= 2 AndAlso Mid(value, 2, 1) = ":" Then value = "/" & Mid(value, 3).TrimStart("/"c)
-            Return System.IO.Path.GetFullPath(value)
+            If Len(value) >= 2 AndAlso Mid(value, 2, 1) = ":" Then value = Mid(value, 3)
+            Return System.IO.Path.GetFullPath("/" & value.TrimStart("/"c))
         End Function
 
         ''' <summary>The open folder; the list shows it, the folders above it and those in it.</summary>

@@ -100,16 +100,23 @@ Public Class ControlTests
 
     <Fact>
     Public Sub AtTheEndTheShowAsksAndPlaysAgainOrOpensTheSettings()
+        ' One folder with a picture of each kind, so that the last scan leaves Dir() with nothing to go on.
+        Dim all = Path.Combine(Pictures, "all")
+        Directory.CreateDirectory(all)
+        For Each picture In {Path.Combine(Pictures, "a.jpg"), Path.Combine(Pictures, "b.png"), Path.Combine(More, "c.gif"), Path.Combine(More, "d.bmp")}
+            File.Copy(picture, Path.Combine(all, Path.GetFileName(picture)))
+        Next
+        File.WriteAllLines(FolderFile, {"1," & all})
         SaveSetting("MelsaVel", "WWV", "Replay", "False")
         Dim main = Start(True, Click(Of frmStart)("btnStart"))
         Assert.True(Ask)
         Using driver As New DialogDriver(Click(Of frmEnding)("btnReplay"), Click(Of frmEnding)("btnSetting"), Click(Of frmSetting)("btnCancel"))
-            Assert.Equal("b.png d.bmp c.gif a.jpg b.png d.bmp c.gif", Walk(main, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter))
+            Assert.Equal("d.bmp b.png c.gif a.jpg d.bmp b.png c.gif", Walk(main, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter))
             Assert.Equal(2, driver.Pending)
             Press(main, Keys.Enter)
             Assert.Equal(0, driver.Pending)
         End Using
-        ' After the settings the show goes on from the first folder, in sight.
+        ' After the settings the show goes on from the first picture, in sight.
         WaitFor(Function() Shown = "a.jpg" AndAlso main.Visible)
         Leave(main)
     End Sub

@@ -119,6 +119,10 @@ Public Class SettingTests
         Assert.InRange(T, 12, 88)
         Assert.InRange(L + FrInWidth, 41, 160)
         Assert.InRange(T + FrInHeight, 13, 88)
+        ' Opened again, the frame tab shows the frame chosen.
+        Dim chosen As String = Nothing
+        Setting(main, Click(Of frmSetting)("btnCancel", Sub(f) chosen = CStr(f.lboxFrame.SelectedItem))).Dispose()
+        Assert.Equal("frame.png", chosen)
         Leave(main)
     End Sub
 

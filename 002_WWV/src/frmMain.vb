@@ -365,6 +365,7 @@ m:
         JPG = False : BMP = False : PNG = False : GIF = False
         GetImageFile = False
         iii = 0
+        PicPath = ""                    ' Dir() has run out: the next step begins a new scan
         ' With neither Ask nor Finish set, the slideshow loops by rescanning from folder 0.
         If Ask = True Or Finish = True Then GoTo mext Else GoTo m
 mext:
