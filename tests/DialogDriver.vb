@@ -39,7 +39,6 @@ Public Class DialogDriver
         Dim act As Action = steps.Peek()(top)
         If act Is Nothing Then Return
         steps.Dequeue()
-        If Environment.GetEnvironmentVariable("WWV_DEBUG") = "1" Then Console.WriteLine("STEP on " & top.GetType().Name & " " & top.Text)
         top.BeginInvoke(act)
     End Sub
 

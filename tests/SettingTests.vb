@@ -48,6 +48,28 @@ Public Class SettingTests
     End Sub
 
     <Fact>
+    Public Sub FolderFilesAndFoldersAreMadeAddedAndDeletedOnDisk()
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Dim made = Path.Combine(Path.GetDirectoryName(FolderFile), "new.txt")
+        Dim afterDelete As String() = Nothing
+        Dim count As String = Nothing
+        Setting(main,
+            Click(Of frmSetting)("btnDelete2"), Answer("Yes"),
+            Click(Of frmSetting)("btnRegist"), Click(Of frmMakeFile)("btnOK", Sub(f) f.tboxFileName.Text = "new"),
+            Click(Of frmSetting)("btnAdd"), Click(Of frmFolder)("btnOK", Sub(f) f.DirListBox1.Path = More),
+            Click(Of frmSetting)("btnDelete", Sub(f) f.CheckedListBox1.SelectedIndex = 0),
+            Click(Of frmSetting)("btnAdd", Sub(f) afterDelete = File.ReadAllLines(made)),
+            Click(Of frmFolder)("btnOK", Sub(f) f.DirListBox1.Path = Pictures),
+            Click(Of frmSetting)("btnDeleteAll"), Answer("Yes"),
+            Click(Of frmSetting)("btnCancel", Sub(f) count = f.lblFolderCount.Text)).Dispose()
+        Assert.False(File.Exists(FolderFile))
+        Assert.Equal({"'=== コメント ==="}, afterDelete)
+        Assert.Equal({"'=== コメント ===", "1," & Pictures & vbTab & vbTab}, File.ReadAllLines(made))
+        Assert.Equal("0", count)
+        Leave(main)
+    End Sub
+
+    <Fact>
     Public Sub TheFolderFileSkipsUntickedFoldersAndKeepsItsMemoLines()
         File.WriteAllLines(FolderFile, {"'first", "'second", "0," & Pictures, "1," & More})
         Dim main = Start(True, Click(Of frmStart)("btnStart"))
