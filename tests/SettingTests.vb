@@ -70,6 +70,17 @@ Public Class SettingTests
     End Sub
 
     <Fact>
+    Public Sub WithNoFolderTickedTheSettingsOpenUntilOneIs()
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Setting(main, Click(Of frmSetting)("btnOK", Sub(f) f.CheckedListBox1.SetItemChecked(0, False)),
+                Answer(), Click(Of frmSetting)("btnOK", Sub(f) f.CheckedListBox1.SetItemChecked(0, True))).Dispose()
+        Assert.Equal({"フォルダ設定が未定です！"}, Messages)
+        Assert.StartsWith("1,", FolderContent(0))
+        WaitFor(Function() Shown = "b.png")
+        Leave(main)
+    End Sub
+
+    <Fact>
     Public Sub TheFolderFileSkipsUntickedFoldersAndKeepsItsMemoLines()
         File.WriteAllLines(FolderFile, {"'first", "'second", "0," & Pictures, "1," & More})
         Dim main = Start(True, Click(Of frmStart)("btnStart"))

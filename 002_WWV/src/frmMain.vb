@@ -263,12 +263,14 @@ Public Class frmMain
     ''' mark extensions already enumerated in the current folder, so each call moves on to the
     ''' next unused extension, then to the next folder. It returns True after showing a picture.
     ''' When every entry is used up it resets iii to 0, and it returns False only if Ask or
-    ''' Finish is set. Otherwise it rescans from the first folder.
+    ''' Finish is set. Otherwise it rescans from the first folder, and opens the settings when a
+    ''' whole rescan finds nothing.
     ''' </summary>
     Private Function GetImageFile() As Boolean
 
         Dim i As Integer
         Dim m As Integer
+        Dim Rescan As Boolean
 
         i = 0
         If UBound(FolderContent) < 0 Then
@@ -367,7 +369,14 @@ m:
         iii = 0
         PicPath = ""                    ' Dir() has run out: the next step begins a new scan
         ' With neither Ask nor Finish set, the slideshow loops by rescanning from folder 0.
-        If Ask = True Or Finish = True Then GoTo mext Else GoTo m
+        If Ask = True Or Finish = True Then GoTo mext
+        ' A whole pass from folder 0 without a picture: as with no folders, the settings open.
+        If Rescan = True Then
+            MsgBox("フォルダ設定が未定です！", MsgBoxStyle.Critical, AppName)
+            Call Setting()
+        End If
+        Rescan = True
+        GoTo m
 mext:
     End Function
 
