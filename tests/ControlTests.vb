@@ -46,6 +46,18 @@ Public Class ControlTests
     End Sub
 
     <Fact>
+    Public Sub ResumingAfterStepsBackShowsTheNewestPicture()
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Press(main, Keys.Enter)
+        ' Before the history wraps, with Space and with Enter while paused.
+        Assert.Equal("b.png a.jpg b.png b.png", Walk(main, Keys.Space, Keys.Left, Keys.Right, Keys.Space))
+        Assert.Equal("b.png b.png", Walk(main, Keys.Space, Keys.Enter))
+        Assert.True(main.Visible)
+        Assert.False(Pause)
+        Leave(main)
+    End Sub
+
+    <Fact>
     Public Sub AClickPausesOrGoesOnADragMovesAndTheWheelResizes()
         Dim main = Start(True, Click(Of frmStart)("btnStart"))
         Raise(main, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))

@@ -14,6 +14,28 @@ Public Class SettingTests
         Return driver
     End Function
 
+    Private Shared ReadOnly Frames As String = Path.Combine(Pictures, "frames")
+
+    ''' <summary>A 100 x 80 frame without alpha, as a BMP is: red outside, a blue opening from (20, 10) to (79, 69).</summary>
+    Private Shared Sub MakeFrame(name As String)
+        Directory.CreateDirectory(Frames)
+        Using frame As New Bitmap(100, 80, Imaging.PixelFormat.Format24bppRgb), g = Graphics.FromImage(frame)
+            g.Clear(Color.Red)
+            g.FillRectangle(Brushes.Blue, 20, 10, 60, 60)
+            frame.Save(Path.Combine(Frames, name), Imaging.ImageFormat.Bmp)
+        End Using
+    End Sub
+
+    ''' <summary>The frame tab: frame mode, the frames folder opened with a double-click, that frame, colours found by themselves.</summary>
+    Private Shared Sub ChooseFrame(f As frmSetting, name As String)
+        f.rbtnFrame.Checked = True
+        f.DirListBox1.Path = Pictures
+        f.DirListBox1.SelectedItem = Frames
+        Raise(f.DirListBox1, "OnDoubleClick", EventArgs.Empty)
+        f.lboxFrame.SelectedItem = name
+        f.rbtnAuto.Checked = True
+    End Sub
+
     Private Shared Function List(f As frmSetting) As String
         Return String.Join("|", f.CheckedListBox1.Items.Cast(Of String)().Select(Function(item, i) If(f.CheckedListBox1.GetItemChecked(i), "1,", "0,") & item.Replace(Pictures, "P")))
     End Function
@@ -102,15 +124,21 @@ Public Class SettingTests
 
     <Fact>
     Public Sub TheDisplayTabSetsIntervalEndSizeAndPlace()
+        SaveSetting("MelsaVel", "WWV", "ChngTimer", "5")
         Dim main = Start(True, Click(Of frmStart)("btnStart"))
         Setting(main, Click(Of frmSetting)("btnOK", Sub(f)
-                                                       f.numTimer.Text = "3"
+                                                       f.numTimer.Text = "0"
+                                                       ' As typing does; Mono leaves it unset for a Text set by code.
+                                                       GetType(UpDownBase).GetProperty("UserEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f.numTimer, True)
+                                                       Assert.True(f.rbtnReplay.Checked)
                                                        f.rbtnFinish.Checked = True
                                                        f.rbtnOriginal.Checked = True
                                                        f.rbtnLowerRight.Checked = True
                                                    End Sub)).Dispose()
-        Assert.Equal(3000, main.ChangeTimer.Interval)
+        ' 0 is brought within the box's minimum, one second; 終了する excludes 最初から繰返す.
+        Assert.Equal(1000, main.ChangeTimer.Interval)
         Assert.True(Finish)
+        Assert.False(Replay)
         ' At its own size in the lower right corner; the show is left before its end closes the program.
         WaitFor(Function() main.Text.EndsWith("b.png ( 100 % )"))
         Assert.Equal(New Size(200 + 8, 100 + 27), main.Size)
@@ -120,24 +148,16 @@ Public Class SettingTests
 
     <Fact>
     Public Sub FrameModeDrawsThePictureInsideTheFramesOpening()
-        ' A 100 x 80 frame: red outside, a blue opening from (20, 10) to (79, 69).
-        Dim frames = Path.Combine(Pictures, "frames")
-        Directory.CreateDirectory(frames)
-        Using frame As New Bitmap(100, 80), g = Graphics.FromImage(frame)
-            g.Clear(Color.Red)
-            g.FillRectangle(Brushes.Blue, 20, 10, 60, 60)
-            frame.Save(Path.Combine(frames, "frame.png"), Imaging.ImageFormat.Png)
+        MakeFrame("frame.bmp")
+        Using yellow As New Bitmap(200, 100), g = Graphics.FromImage(yellow)
+            g.Clear(Color.Yellow)
+            yellow.Save(Path.Combine(Pictures, "b.png"), Imaging.ImageFormat.Png)
         End Using
         Dim main = Start(True, Click(Of frmStart)("btnStart"))
         Dim preview As Image = Nothing
         Setting(main, Click(Of frmSetting)("btnOK", Sub(f)
-                                                       f.rbtnFrame.Checked = True
-                                                       f.DirListBox1.Path = Pictures
-                                                       f.DirListBox1.SelectedItem = frames
-                                                       Raise(f.DirListBox1, "OnDoubleClick", EventArgs.Empty)
-                                                       f.lboxFrame.SelectedItem = "frame.png"
+                                                       ChooseFrame(f, "frame.bmp")
                                                        preview = f.pboxFrame.Image
-                                                       f.rbtnAuto.Checked = True
                                                    End Sub)).Dispose()
         Assert.NotNull(preview)
         Assert.Equal(FormBorderStyle.None, main.FormBorderStyle)
@@ -152,16 +172,50 @@ Public Class SettingTests
         Assert.InRange(T, 12, 88)
         Assert.InRange(L + FrInWidth, 41, 160)
         Assert.InRange(T + FrInHeight, 13, 88)
+        ' The opening shows the picture, not the frame's colour made white.
+        Using shot As New Bitmap(main.ClientSize.Width, main.ClientSize.Height), g = Graphics.FromImage(shot)
+            Raise(main, "OnPaint", New PaintEventArgs(g, main.ClientRectangle))
+            Assert.Equal(Color.Yellow.ToArgb(), shot.GetPixel(shot.Width \ 2, shot.Height \ 2).ToArgb())
+        End Using
         ' Opened again, the frame tab shows the frame chosen.
         Dim chosen As String = Nothing
         Setting(main, Click(Of frmSetting)("btnCancel", Sub(f) chosen = CStr(f.lboxFrame.SelectedItem))).Dispose()
-        Assert.Equal("frame.png", chosen)
+        Assert.Equal("frame.bmp", chosen)
+        Leave(main)
+    End Sub
+
+    <Fact(Explicit:=True)>
+    Public Sub ChildChoosesRandomFramesAndCloses()
+        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Setting(main, Click(Of frmSetting)("btnOK", Sub(f)
+                                                       ChooseFrame(f, "one.bmp")
+                                                       f.cboxRandomFrame.Checked = True
+                                                   End Sub)).Dispose()
+        Press(main, Keys.Escape)
+    End Sub
+
+    <Fact>
+    Public Sub EveryRandomFrameComesUpAndTheListKeepsAcrossRestarts()
+        MakeFrame("one.bmp")
+        MakeFrame("two.bmp")
+        RunChild(NameOf(ChildChoosesRandomFramesAndCloses))
+        Dim list = Path.Combine(Application.StartupPath, "frames", "Frames.txt")
+        Assert.Equal({"one.bmp", "two.bmp"}, File.ReadAllLines(list).OrderBy(Function(name) name))
+        Dim main = Start(False, Click(Of frmStart)("btnStart"))
+        Dim drawn As New HashSet(Of String)
+        For i = 1 To 20
+            Press(main, Keys.Enter)
+            drawn.Add(FrameFile)
+        Next
+        Assert.Equal({"one.bmp", "two.bmp"}, drawn.OrderBy(Function(name) name))
+        File.Delete(list)
         Leave(main)
     End Sub
 
     <Fact(Explicit:=True)>
     Public Sub ChildEndsFromTheSettings()
         Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        Setting(main, Click(Of frmSetting)("btnOK", Sub(f) f.rbtnFinish.Checked = True)).Dispose()
         Setting(main, Click(Of frmSetting)("btnEnd"))
     End Sub
 
@@ -169,12 +223,16 @@ Public Class SettingTests
     Public Sub SettingsEndClosesTheProgramAndCancelChangesNothing()
         RunChild(NameOf(ChildEndsFromTheSettings))
         Assert.Equal("Std", GetSetting("MelsaVel", "WWV", "Frame", ""))
+        ' The end mode comes back; a long interval keeps the show from ending, and closing, this run.
+        SaveSetting("MelsaVel", "WWV", "ChngTimer", "10")
         Dim main = Start(False, Click(Of frmStart)("btnStart"))
+        Assert.True(Finish)
+        Assert.False(Ask)
         Setting(main, Click(Of frmSetting)("btnCancel", Sub(f)
                                                            f.numTimer.Text = "7"
                                                            f.rbtnNone.Checked = True
                                                        End Sub)).Dispose()
-        Assert.Equal(1000, main.ChangeTimer.Interval)
+        Assert.Equal(10000, main.ChangeTimer.Interval)
         Assert.Equal("Std", Frame)
         Assert.Equal(FormBorderStyle.Sizable, main.FormBorderStyle)
         Leave(main)

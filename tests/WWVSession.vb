@@ -32,7 +32,7 @@ Public MustInherit Class WWVSession
         ' What a new process would start with: the fields that no setting restores.
         Finish = False : Ask = False : Pause = False : OldImage = False : Ending = False : Canceled = False
         ReDim OldImageFile(6) : OldImageCountR = 0 : ReDim FolderContent(3000)
-        JPG = False : BMP = False : PNG = False : GIF = False : ImageFile = ""
+        JPG = False : BMP = False : PNG = False : GIF = False : ImageFile = "" : FrInWidth = 0
         SaveSetting("MelsaVel", "WWV", "ChngTimer", "1")
     End Sub
 
@@ -64,7 +64,7 @@ Public MustInherit Class WWVSession
             Assert.Equal(0, driver.Pending)
             Assert.Empty(driver.Unanswered)
         End Using
-        WaitFor(Function() main.Text.EndsWith(" %)") OrElse main.Text.EndsWith(" % )")) ' painted once
+        WaitFor(Function() main.Text.EndsWith(" %)") OrElse main.Text.EndsWith(" % )") OrElse FrInWidth > 0) ' painted once, framed or not
         Started.Add(main)
         Return main
     End Function

@@ -8,6 +8,8 @@ Public Class frmMain
 
         'この呼び出しは、Windows フォーム デザイナで必要です。
         InitializeComponent()
+        ' Mono's ToolTip shows nothing on a form without an active child control unless ShowAlways is set.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then ToolTip1.ShowAlways = True
 
     End Sub
 
@@ -92,7 +94,7 @@ Public Class frmMain
                     FrContent(i) = LineInput(FrFile)
                     i = i + 1
                 Loop
-                ReDim Preserve FrContent(i - 1)
+                ReDim Preserve FrContent(i)
                 FileClose(FrFile)
                 Call SelectRandomFrame()
             Catch
@@ -128,6 +130,8 @@ Public Class frmMain
                     FrameFile = "frmレインボー.png"
                     FrameBmp = New Bitmap((Application.StartupPath & "\frames\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
                 End Try
+                ' Copied into a 32-bit ARGB bitmap first: Mono's MakeTransparent paints the key colour white on a 24-bit one.
+                FrameBmp = New Bitmap(FrameBmp)
                 FrameBmp.MakeTransparent(FrInTC)
                 FrameBmpW = FrameBmp.Width
                 FrameBmpH = FrameBmp.Height
@@ -197,6 +201,7 @@ Public Class frmMain
         End Select
         SelectTab = CInt(GetSetting("MelsaVel", "WWV", "SelectTab", "0"))
         Replay = CBool(GetSetting("MelsaVel", "WWV", "Replay", "1"))
+        Finish = CBool(GetSetting("MelsaVel", "WWV", "Finish", "0"))
         Fade = CBool(GetSetting("MelsaVel", "WWV", "Fade", "0"))
         ChngTimer = CInt(GetSetting("MelsaVel", "WWV", "ChngTimer", "10"))
         ' The interval is in seconds; zero or a negative value falls back to 10, which is
@@ -479,6 +484,7 @@ mext:
             If FrRandom = True Then Call SelectRandomFrame()
             Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
             FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
+            FrameBmp = New Bitmap(FrameBmp)
             FrameBmp.MakeTransparent(FrInTC)
             FrameBmpW = FrameBmp.Width
             FrameBmpH = FrameBmp.Height
@@ -506,10 +512,9 @@ mext:
     Private Sub SelectRandomFrame()
         Dim rd As Integer
         Randomize()
-        ' rd lies in 0 to UBound(FrContent) - 3; with UBound 9 it is 0 to 6. With too few
-        ' entries rd is negative, the lookup throws, and the Catch keeps the current FrameFile
-        ' or falls back to the registry value if it is empty.
-        rd = CInt(Int((UBound(FrContent) - 2) * Rnd()))
+        ' The names fill 0 to UBound(FrContent) - 1 (the last slot is spare), and rd lies in that
+        ' range.
+        rd = CInt(Int(UBound(FrContent) * Rnd()))
         Try
             FrameFile = FrContent(rd)
         Catch
@@ -554,6 +559,7 @@ mext:
                 If FrRandom = True Then Call SelectRandomFrame()
                 Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
                 FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
+                FrameBmp = New Bitmap(FrameBmp)
                 FrameBmp.MakeTransparent(FrInTC)
                 FrameBmpW = FrameBmp.Width
                 FrameBmpH = FrameBmp.Height
@@ -687,7 +693,7 @@ mext:
                     Pause = False
                     If OldImage = True Then
                         OldImage = False
-                        ImageFile = OldImageFile(0)
+                        ImageFile = OldImageFile(If(OldImageCountW < 0, 0, OldImageCountW + 1))
                     Else
                         ImageFile = PicPath & "\" & Dir()
                         If ImageFile = PicPath & "\" Then
@@ -702,6 +708,7 @@ mext:
                         If FrRandom = True Then Call SelectRandomFrame()
                         Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
                         FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
+                        FrameBmp = New Bitmap(FrameBmp)
                         FrameBmp.MakeTransparent(FrInTC)
                         FrameBmpW = FrameBmp.Width
                         FrameBmpH = FrameBmp.Height
@@ -810,6 +817,7 @@ mext:
                                 If FrRandom = True Then Call SelectRandomFrame()
                                 Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
                                 FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
+                                FrameBmp = New Bitmap(FrameBmp)
                                 FrameBmp.MakeTransparent(FrInTC)
                                 FrameBmpW = FrameBmp.Width
                                 FrameBmpH = FrameBmp.Height
@@ -878,12 +886,12 @@ mext:
                         Call PutMemo(ImageFile)
                     End If
                 End If
-            ' While paused, Enter resumes from history slot 0; otherwise it advances at once.
+            ' While paused, Enter resumes with the newest history entry; otherwise it advances at once.
             Case Keys.Enter
                 If Pause = True Then
                     OldImage = False
                     Pause = False
-                    ImageFile = OldImageFile(0)
+                    ImageFile = OldImageFile(If(OldImageCountW < 0, 0, OldImageCountW + 1))
                     Call PutMemo(ImageFile)
                     ChangeTimer.Start()
                 Else
@@ -1052,6 +1060,7 @@ mext:
                 If FrRandom = True Then Call SelectRandomFrame()
                 Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
                 FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
+                FrameBmp = New Bitmap(FrameBmp)
                 FrameBmp.MakeTransparent(FrInTC)
                 FrameBmpW = FrameBmp.Width
                 FrameBmpH = FrameBmp.Height
@@ -1419,6 +1428,7 @@ mext:
         SaveSetting("MelsaVel", "WWV", "ChngTimer", ChngTimer.ToString)
         SaveSetting("MelsaVel", "WWV", "SkipWelcome", SkipWelcome.ToString)
         SaveSetting("MelsaVel", "WWV", "Replay", Replay.ToString)
+        SaveSetting("MelsaVel", "WWV", "Finish", Finish.ToString)
         SaveSetting("MelsaVel", "WWV", "Fade", Fade.ToString)
         SaveSetting("MelsaVel", "WWV", "SelectTab", SelectTab.ToString)
         SaveSetting("MelsaVel", "WWV", "FrameRef", FrameRef.ToString)

@@ -379,7 +379,7 @@ Partial Class frmSetting
         '
         'tabPicDisplay
         '
-        Me.tabPicDisplay.Controls.AddRange(New System.Windows.Forms.Control() {Me.numTimer, Me.rbtnAsk, Me.Label1, Me.Label2, Me.rbtnReplay, Me.GroupBox1, Me.GroupBox2, Me.GroupBox5})
+        Me.tabPicDisplay.Controls.AddRange(New System.Windows.Forms.Control() {Me.numTimer, Me.Label1, Me.Label2, Me.GroupBox1, Me.GroupBox2, Me.GroupBox5})
         Me.tabPicDisplay.Location = New System.Drawing.Point(4, 21)
         Me.tabPicDisplay.Name = "tabPicDisplay"
         Me.tabPicDisplay.Size = New System.Drawing.Size(432, 347)
@@ -400,7 +400,7 @@ Partial Class frmSetting
         '
         'rbtnAsk
         '
-        Me.rbtnAsk.Location = New System.Drawing.Point(196, 296)
+        Me.rbtnAsk.Location = New System.Drawing.Point(164, 24)
         Me.rbtnAsk.Name = "rbtnAsk"
         Me.rbtnAsk.Size = New System.Drawing.Size(68, 24)
         Me.rbtnAsk.TabIndex = 8
@@ -408,7 +408,7 @@ Partial Class frmSetting
         '
         'rbtnReplay
         '
-        Me.rbtnReplay.Location = New System.Drawing.Point(76, 296)
+        Me.rbtnReplay.Location = New System.Drawing.Point(44, 24)
         Me.rbtnReplay.Name = "rbtnReplay"
         Me.rbtnReplay.TabIndex = 8
         Me.rbtnReplay.Text = "最初から繰返す"
@@ -763,7 +763,7 @@ Partial Class frmSetting
         '
         'GroupBox5
         '
-        Me.GroupBox5.Controls.AddRange(New System.Windows.Forms.Control() {Me.rbtnFinish})
+        Me.GroupBox5.Controls.AddRange(New System.Windows.Forms.Control() {Me.rbtnAsk, Me.rbtnReplay, Me.rbtnFinish})
         Me.GroupBox5.Location = New System.Drawing.Point(32, 272)
         Me.GroupBox5.Name = "GroupBox5"
         Me.GroupBox5.Size = New System.Drawing.Size(368, 60)

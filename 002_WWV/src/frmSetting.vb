@@ -180,7 +180,7 @@ Public Class frmSetting
 
 
         ' numTimer is limited to 1 through 32767, which fits in an Integer.
-        ChngTimer = CInt(numTimer.Text)
+        ChngTimer = CInt(numTimer.Value)
         If rbtnFree.Checked = True Then MyPicSize = PicSize.Free
         If rbtnOriginal.Checked = True Then MyPicSize = PicSize.Original
         If rbtnMax.Checked = True Then MyPicSize = PicSize.Max
