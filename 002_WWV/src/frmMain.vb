@@ -385,6 +385,11 @@ m:
 mext:
     End Function
 
+    ''' <summary>The newest history entry: slot 0 once the history has wrapped, OldImageCountW + 1 before.</summary>
+    Private Function NewestOldImage() As String
+        Return OldImageFile(If(OldImageCountW < 0, 0, OldImageCountW + 1))
+    End Function
+
     ''' <summary>
     ''' Keeps a history of shown pictures. While OldImageCountW is 0 or more, slots fill from
     ''' UBound - 1 downward, so the newest entry sits at OldImageCountW + 1. Once it reaches -1,
@@ -395,7 +400,7 @@ mext:
     Private Sub SaveOldImage(ByVal ImageFile As String)
         Dim i As Integer
         ' GetImageFile saves the picture it finds, so the caller's save of the same one is not repeated.
-        If ImageFile = OldImageFile(If(OldImageCountW < 0, 0, OldImageCountW + 1)) Then Exit Sub
+        If ImageFile = NewestOldImage() Then Exit Sub
         If OldImageCountW < 0 Then
             For i = UBound(OldImageFile) - 1 To 1 Step -1
                 OldImageFile(i) = OldImageFile(i - 1)
@@ -693,7 +698,7 @@ mext:
                     Pause = False
                     If OldImage = True Then
                         OldImage = False
-                        ImageFile = OldImageFile(If(OldImageCountW < 0, 0, OldImageCountW + 1))
+                        ImageFile = NewestOldImage()
                     Else
                         ImageFile = PicPath & "\" & Dir()
                         If ImageFile = PicPath & "\" Then
@@ -891,7 +896,7 @@ mext:
                 If Pause = True Then
                     OldImage = False
                     Pause = False
-                    ImageFile = OldImageFile(If(OldImageCountW < 0, 0, OldImageCountW + 1))
+                    ImageFile = NewestOldImage()
                     Call PutMemo(ImageFile)
                     ChangeTimer.Start()
                 Else
