@@ -127,9 +127,8 @@ Public Class SettingTests
         SaveSetting("MelsaVel", "WWV", "ChngTimer", "5")
         Dim main = Start(True, Click(Of frmStart)("btnStart"))
         Setting(main, Click(Of frmSetting)("btnOK", Sub(f)
+                                                       ' As typing leaves it under Mono: Text typed, Value not yet changed.
                                                        f.numTimer.Text = "0"
-                                                       ' As typing does; Mono leaves it unset for a Text set by code.
-                                                       GetType(UpDownBase).GetProperty("UserEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f.numTimer, True)
                                                        Assert.True(f.rbtnReplay.Checked)
                                                        f.rbtnFinish.Checked = True
                                                        f.rbtnOriginal.Checked = True
@@ -143,6 +142,12 @@ Public Class SettingTests
         WaitFor(Function() main.Text.EndsWith("b.png ( 100 % )"))
         Assert.Equal(New Size(200 + 8, 100 + 27), main.Size)
         Assert.Equal(New Point(SystemInformation.WorkingArea.Width - main.Width, SystemInformation.WorkingArea.Height - main.Height), main.Location)
+        ' The next picture would be the end: replayed here, with an interval within the limits.
+        Setting(main, Click(Of frmSetting)("btnOK", Sub(f)
+                                                       f.numTimer.Text = "3"
+                                                       f.rbtnReplay.Checked = True
+                                                   End Sub)).Dispose()
+        Assert.Equal(3000, main.ChangeTimer.Interval)
         Leave(main)
     End Sub
 

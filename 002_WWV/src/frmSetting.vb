@@ -179,7 +179,9 @@ Public Class frmSetting
         End If
 
 
-        ' numTimer is limited to 1 through 32767, which fits in an Integer.
+        ' Under Mono a typed number may be only in Text until the box loses focus: it is taken,
+        ' held within the box's limits (1 through 32767, which fit in an Integer).
+        If IsNumeric(numTimer.Text) Then numTimer.Value = CDec(Math.Min(Math.Max(CDbl(numTimer.Text), numTimer.Minimum), numTimer.Maximum))
         ChngTimer = CInt(numTimer.Value)
         If rbtnFree.Checked = True Then MyPicSize = PicSize.Free
         If rbtnOriginal.Checked = True Then MyPicSize = PicSize.Original
