@@ -10,6 +10,8 @@ Public Class clsRegistry
         objKey = objKey.OpenSubKey("Software\" & KeyName)
         If objKey Is Nothing Then
             CheckRegKey = False
+        Else
+            objKey.Close()
         End If
     End Function
     ''' <summary>
