@@ -77,7 +77,8 @@ Public Class SettingTests
         Dim count As String = Nothing
         Setting(main,
             Click(Of frmSetting)("btnDelete2"), Answer("Yes"),
-            Click(Of frmSetting)("btnRegist"), Click(Of frmMakeFile)("btnOK", Sub(f) f.tboxFileName.Text = "new"),
+            Click(Of frmSetting)("btnRegist", Sub(f) File.WriteAllText(made, "'old")),
+            Click(Of frmMakeFile)("btnOK", Sub(f) f.tboxFileName.Text = "new"), Answer("Yes"),
             Click(Of frmSetting)("btnAdd"), Click(Of frmFolder)("btnOK", Sub(f) f.DirListBox1.Path = More),
             Click(Of frmSetting)("btnDelete", Sub(f) f.CheckedListBox1.SelectedIndex = 0),
             Click(Of frmSetting)("btnAdd", Sub(f) afterDelete = File.ReadAllLines(made)),
@@ -85,6 +86,7 @@ Public Class SettingTests
             Click(Of frmSetting)("btnDeleteAll"), Answer("Yes"),
             Click(Of frmSetting)("btnCancel", Sub(f) count = f.lblFolderCount.Text)).Dispose()
         Assert.False(File.Exists(FolderFile))
+        ' A name already on disk is written anew once 上書き is answered Yes.
         Assert.Equal({"'=== コメント ==="}, afterDelete)
         Assert.Equal({"'=== コメント ===", "1," & Pictures & vbTab & vbTab}, File.ReadAllLines(made))
         Assert.Equal("0", count)
@@ -93,7 +95,11 @@ Public Class SettingTests
 
     <Fact>
     Public Sub WithNoFolderTickedTheSettingsOpenUntilOneIs()
-        Dim main = Start(True, Click(Of frmStart)("btnStart"))
+        ' A folder file without folders: a cancel opens the settings again, until one is added.
+        File.WriteAllLines(FolderFile, {"'memo"})
+        Dim main = Start(True, Click(Of frmStart)("btnStart"), Answer(), Click(Of frmSetting)("btnCancel"), Answer(),
+                         Click(Of frmSetting)("btnAdd"), Click(Of frmFolder)("btnOK", Sub(f) f.DirListBox1.Path = Pictures),
+                         Click(Of frmSetting)("btnOK"))
         Setting(main, Click(Of frmSetting)("btnOK", Sub(f) f.CheckedListBox1.SetItemChecked(0, False)),
                 Answer(), Click(Of frmSetting)("btnOK", Sub(f) f.CheckedListBox1.SetItemChecked(0, True))).Dispose()
         Assert.Equal({"フォルダ設定が未定です！"}, Messages)
@@ -158,6 +164,8 @@ Public Class SettingTests
             g.Clear(Color.Yellow)
             yellow.Save(Path.Combine(Pictures, "b.png"), Imaging.ImageFormat.Png)
         End Using
+        Dim background = Path.Combine(Pictures, "a.jpg")
+        SaveSetting("MelsaVel", "WWV", "FBackImage", background)
         Dim main = Start(True, Click(Of frmStart)("btnStart"))
         Dim preview As Image = Nothing
         Setting(main, Click(Of frmSetting)("btnOK", Sub(f)
@@ -182,10 +190,30 @@ Public Class SettingTests
             Raise(main, "OnPaint", New PaintEventArgs(g, main.ClientRectangle))
             Assert.Equal(Color.Yellow.ToArgb(), shot.GetPixel(shot.Width \ 2, shot.Height \ 2).ToArgb())
         End Using
-        ' Opened again, the frame tab shows the frame chosen.
+        ' Opened again, the frame tab shows the frame chosen; a background picker cancelled keeps the picture.
         Dim chosen As String = Nothing
-        Setting(main, Click(Of frmSetting)("btnCancel", Sub(f) chosen = CStr(f.lboxFrame.SelectedItem))).Dispose()
+        Setting(main, Click(Of frmSetting)("btnCancel", Sub(f)
+                                                           chosen = CStr(f.lboxFrame.SelectedItem)
+                                                           Raise(f.pboxImage, "OnClick", EventArgs.Empty)
+                                                       End Sub),
+                Function(f) If(f.GetType().Name = "DialogForm", Sub() f.CancelButton.PerformClick(), CType(Nothing, Action))).Dispose()
         Assert.Equal("frame.bmp", chosen)
+        Assert.Equal(background, FBackImage)
+        Leave(main)
+    End Sub
+
+    <Fact>
+    Public Sub AFrameGoneSinceTheLastCloseGivesWayToTheDefaultFrame()
+        SaveSetting("MelsaVel", "WWV", "Frame", "Frame")
+        SaveSetting("MelsaVel", "WWV", "FrameFolder", Frames)
+        SaveSetting("MelsaVel", "WWV", "FrameFile", "gone.bmp")
+        Dim main = Start(True, Answer(), Click(Of frmStart)("btnStart"))
+        Assert.Contains("以前のフレームファイル： " & Frames & "\gone.bmp が見つかりません！", Messages)
+        ' The next picture comes in the default frame, measured: its opening spans the whole 320 x 240 picture.
+        Press(main, Keys.Enter)
+        Assert.Equal("b.png", Shown)
+        Assert.Equal(Path.Combine(Application.StartupPath, "frames"), FrameFolder.Replace("\"c, "/"c))
+        Assert.Equal({319, 239}, {FrWidth, FrHeight})
         Leave(main)
     End Sub
 

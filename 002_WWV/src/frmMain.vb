@@ -128,6 +128,8 @@ Public Class frmMain
                 Catch
                     MsgBox("以前のフレームファイル： " & FrameFolder & "\" & FrameFile & " が見つかりません！", MsgBoxStyle.Critical, AppName)
                     FrameFile = "frmレインボー.png"
+                    FrameFolder = Application.StartupPath & "\frames"     ' the next picture loads the frame from here
+                    Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
                     FrameBmp = New Bitmap((Application.StartupPath & "\frames\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
                 End Try
                 ' Copied into a 32-bit ARGB bitmap first: Mono's MakeTransparent paints the key colour white on a 24-bit one.
@@ -278,10 +280,12 @@ Public Class frmMain
         Dim Rescan As Boolean
 
         i = 0
-        If UBound(FolderContent) < 0 Then
+        ' A cancelled setting leaves the list empty, so the settings open again until it has an entry.
+        Do While UBound(FolderContent) < 0
+            ChangeTimer.Stop()              ' started again by a cancel: no step on an empty list
             MsgBox("フォルダ設定が未定です！", MsgBoxStyle.Critical, AppName)
             Call Setting()
-        End If
+        Loop
         If iii > UBound(FolderContent) Then
             iii = 0
             JPG = False
@@ -1316,6 +1320,7 @@ mext:
                     e.Graphics.DrawImage(BackBmp, 0, 0, newW + 1, newH + 1)
                     dImage.Dispose()
                     bg.Dispose()
+                    BackBmp.Dispose()
                 Else
                     Try
                         e.Graphics.DrawImage(dImage, 0, 0, newW, newH)
@@ -1385,6 +1390,7 @@ mext:
                 str = LineInput(MemoFileNumber)
                 PicMemo = PicMemo & str & vbCrLf
             Loop
+            FileClose(MemoFileNumber)           ' closed before the trim, which throws on an empty memo
             ' Trailing CR and LF characters are removed, so the tooltip does not end with a
             ' blank line.
             Do
@@ -1394,7 +1400,6 @@ mext:
                     Exit Do
                 End If
             Loop
-            FileClose(MemoFileNumber)
         Catch
             PicMemo = ImageFile
         End Try

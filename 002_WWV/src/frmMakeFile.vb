@@ -26,9 +26,8 @@ Partial Public Class frmMakeFile
         '拡張子は必ず".txt"
         If FileName <> "" Then          '既に同じファイルがあった場合
             Select Case MsgBox("既に同じ名前のファイルがあります。上書きしてもいいですか？", MsgBoxStyle.YesNoCancel, "ファイル名エラー")
+                ' Yes goes on to write the file anew below.
                 Case MsgBoxResult.Yes
-                    Me.Close()
-                    Exit Sub
                 ' No keeps the dialog open so another name can be typed, and reports no file to
                 ' the caller.
                 Case MsgBoxResult.No

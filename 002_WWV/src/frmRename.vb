@@ -17,17 +17,18 @@ Partial Public Class frmRename
 
     Private Sub frmRename_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tboxFileName.Text = FileName
+        FileName = ""                   ' a close without a name taken by OK is a cancel
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim TestName As String
-        FileName = tboxFileName.Text
         TestName = Dir(Application.StartupPath + "\folders\" + tboxFileName.Text & ".txt")
         ' On a name clash the dialog stays open for another try.
         If TestName <> "" Then
             MsgBox("既に同じ名前のファイルがあります！", MsgBoxStyle.OkOnly, AppName)
             Exit Sub
         End If
+        FileName = tboxFileName.Text
         Me.Close()
     End Sub
 

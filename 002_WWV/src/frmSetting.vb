@@ -677,16 +677,15 @@ Public Class frmSetting
     End Sub
 
     Private Sub pboxColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pboxColor.Click
-        ' The dialog result is not checked. On cancel, Color keeps its last value and is still
-        ' applied.
-        ColorDialog1.ShowDialog()
+        ' On cancel the colour stays as it was.
+        If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         pboxColor.BackColor = ColorDialog1.Color
         FBackColor = ColorDialog1.Color
     End Sub
 
     Private Sub pboxImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pboxImage.Click
-        ' On cancel, FileName keeps its previous value, so an earlier choice is loaded again.
-        OpenFileDialog1.ShowDialog()
+        ' On cancel the picture stays as it was.
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         FBackImage = OpenFileDialog1.FileName
         If FBackImage <> "" Then
             pboxImage.Image = Image.FromFile(FBackImage)
