@@ -28,6 +28,8 @@ Partial Public Class frmMakeMemo
                 BufferString = LineInput(FreeFileNo)
                 tboxMemo.Text += BufferString & vbCrLf
             Loop
+            ' The last line's break is dropped, or a save would keep it as an empty line.
+            If tboxMemo.Text <> "" Then tboxMemo.Text = Mid(tboxMemo.Text, 1, Len(tboxMemo.Text) - 2)
             FileClose(FreeFileNo)
         Catch
         End Try
