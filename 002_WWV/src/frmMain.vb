@@ -130,7 +130,7 @@ Public Class frmMain
                     FrameFile = "frmレインボー.png"
                     FrameFolder = Application.StartupPath & "\frames"     ' the next picture loads the frame from here
                     Call GetFrameAttrib(FrameFolder & "\" & FrameFile)
-                    FrameBmp = New Bitmap((Application.StartupPath & "\frames\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
+                    FrameBmp = New Bitmap((FrameFolder & "\" & FrameFile).Replace("\"c, IO.Path.DirectorySeparatorChar))
                 End Try
                 ' Copied into a 32-bit ARGB bitmap first: Mono's MakeTransparent paints the key colour white on a 24-bit one.
                 FrameBmp = New Bitmap(FrameBmp)
