@@ -368,8 +368,8 @@ Module Module1
     ''' local of the same name hides the one here.
     ''' </summary>
     Public NumPath As Integer
-    Public iii As Integer
-    Public jjj As Integer
+    Public FolderIndex As Integer
+    Public ExtIndex As Integer
     Public k As Integer
 
     ''' <summary>

@@ -220,12 +220,12 @@ Public Class frmMain
         StartFolderNum = CInt(GetSetting("MelsaVel", "WWV", "StartFolderNum", "0"))
         If StartFolderNum < 0 Then StartFolderNum = 0
         EndFolderOn = CBool(GetSetting("MelsaVel", "WWV", "EndFolderOn", "0"))
-        ' iii is the folder entry to start from. It is StartFolderNum when both EndFolderOn
+        ' FolderIndex is the folder entry to start from. It is StartFolderNum when both EndFolderOn
         ' and StartFolderOn are set, and otherwise the EndFolderNum saved at the last close.
         If EndFolderOn = True Then
-            If StartFolderOn = True Then iii = StartFolderNum
+            If StartFolderOn = True Then FolderIndex = StartFolderNum
         Else
-            iii = CInt(GetSetting("MelsaVel", "WWV", "EndFolderNum", EndFolderNum.ToString))
+            FolderIndex = CInt(GetSetting("MelsaVel", "WWV", "EndFolderNum", EndFolderNum.ToString))
         End If
         SkipWelcome = CBool(GetSetting("MelsaVel", "WWV", "SkipWelcome", "0"))
         If SkipWelcome = False Then
@@ -266,10 +266,10 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Finds the next picture starting at folder entry iii. The JPG, BMP, PNG and GIF flags
+    ''' Finds the next picture starting at folder entry FolderIndex. The JPG, BMP, PNG and GIF flags
     ''' mark extensions already enumerated in the current folder, so each call moves on to the
     ''' next unused extension, then to the next folder. It returns True after showing a picture.
-    ''' When every entry is used up it resets iii to 0, and it returns False only if Ask or
+    ''' When every entry is used up it resets FolderIndex to 0, and it returns False only if Ask or
     ''' Finish is set. Otherwise it rescans from the first folder, and opens the settings when a
     ''' whole rescan finds nothing.
     ''' </summary>
@@ -286,8 +286,8 @@ Public Class frmMain
             MsgBox("フォルダ設定が未定です！", MsgBoxStyle.Critical, AppName)
             Call Setting()
         Loop
-        If iii > UBound(FolderContent) Then
-            iii = 0
+        If FolderIndex > UBound(FolderContent) Then
+            FolderIndex = 0
             JPG = False
             BMP = False
             PNG = False
@@ -298,19 +298,19 @@ m:
             ' Only entries whose first character is "1" are scanned. The path starts at the
             ' third character and ends before an optional tab. Example: "1?C:\Pics" followed
             ' by a tab at position 10 gives Mid(s, 3, 7) = "C:\Pics".
-            If Mid(FolderContent(iii), 1, 1) = "1" Then
-                m = InStr(FolderContent(iii), vbTab)
+            If Mid(FolderContent(FolderIndex), 1, 1) = "1" Then
+                m = InStr(FolderContent(FolderIndex), vbTab)
                 If m = 0 Then
-                    PicPath = CStr(Mid(FolderContent(iii), 3, Len(FolderContent(iii)) - 2))
+                    PicPath = CStr(Mid(FolderContent(FolderIndex), 3, Len(FolderContent(FolderIndex)) - 2))
                 Else
-                    PicPath = CStr(Mid(FolderContent(iii), 3, m - 3))
+                    PicPath = CStr(Mid(FolderContent(FolderIndex), 3, m - 3))
                 End If
-                jjj = 0
-                ' jjj 0 to 3 stands for jpg, bmp, png and gif in that order. Callers clear
+                ExtIndex = 0
+                ' ExtIndex 0 to 3 stands for jpg, bmp, png and gif in that order. Callers clear
                 ' ImageFile first, so an extension already marked done leaves it empty and the
                 ' scan moves on.
-                Do While jjj <= 3
-                    Select Case jjj
+                Do While ExtIndex <= 3
+                    Select Case ExtIndex
                         Case 0
                             If JPG = False Then
                                 ' Dir with a pattern starts a new enumeration. Later Dir()
@@ -350,7 +350,7 @@ m:
                     If ImageFile <> "" Then
                         Dim m2 As Integer
                         m2 = Len(PicPath)
-                        If Mid(PicPath, 1, m2) = Mid(FolderContent(iii), 3, m2) Then
+                        If Mid(PicPath, 1, m2) = Mid(FolderContent(FolderIndex), 3, m2) Then
                             ' Dir returns only the file name, so the folder path is put in
                             ' front of it.
                             If Mid(ImageFile, 1, Len(PicPath)) <> PicPath Then
@@ -367,15 +367,15 @@ m:
                         First = False
                         GoTo mext
                     End If
-                    jjj = jjj + 1
+                    ExtIndex = ExtIndex + 1
                 Loop
                 JPG = False : BMP = False : PNG = False : GIF = False
             End If
-            iii = iii + 1
-        Loop While iii <= UBound(FolderContent)
+            FolderIndex = FolderIndex + 1
+        Loop While FolderIndex <= UBound(FolderContent)
         JPG = False : BMP = False : PNG = False : GIF = False
         GetImageFile = False
-        iii = 0
+        FolderIndex = 0
         PicPath = ""                    ' Dir() has run out: the next step begins a new scan
         ' With neither Ask nor Finish set, the slideshow loops by rescanning from folder 0.
         If Ask = True Or Finish = True Then GoTo mext
@@ -430,23 +430,23 @@ mext:
         TimeUp = True
         ChangeTimer.Stop()
         i = UBound(FolderContent)
-        ' PageUp and Go Next can push iii past the last entry. It wraps to 0 here with the
+        ' PageUp and Go Next can push FolderIndex past the last entry. It wraps to 0 here with the
         ' extension flags reset.
-        If iii > UBound(FolderContent) Then
+        If FolderIndex > UBound(FolderContent) Then
             ImageCount = 0
             JPG = False : BMP = False : PNG = False : GIF = False
-            iii = 0
+            FolderIndex = 0
         End If
         ' Works out the current entry's path again. A disabled entry, or a path that differs
-        ' from PicPath because iii was moved by Go Back or Go Next, forces a fresh folder
+        ' from PicPath because FolderIndex was moved by Go Back or Go Next, forces a fresh folder
         ' scan.
-        j = InStr(FolderContent(iii), vbTab)
+        j = InStr(FolderContent(FolderIndex), vbTab)
         If j = 0 Then
-            path = Mid(FolderContent(iii), 3, Len(FolderContent(iii)) - 2)
+            path = Mid(FolderContent(FolderIndex), 3, Len(FolderContent(FolderIndex)) - 2)
         Else
-            path = Mid(FolderContent(iii), 3, CInt(j) - 3)
+            path = Mid(FolderContent(FolderIndex), 3, CInt(j) - 3)
         End If
-        If Mid(FolderContent(iii), 1, 1) = "0" Or PicPath <> path Then
+        If Mid(FolderContent(FolderIndex), 1, 1) = "0" Or PicPath <> path Then
             ' PicPath & "\" is the sentinel for "this enumeration is finished"; the test below
             ' sends it to GetImageFile.
             ImageFile = PicPath & "\"
@@ -472,7 +472,7 @@ mext:
                         Replay = False
                         ImageCount = 0
                         JPG = False : BMP = False : PNG = False : GIF = False
-                        iii = 0
+                        FolderIndex = 0
                         Call GetImageFile()
                     End If
                     If Finish = True Then
@@ -482,7 +482,7 @@ mext:
                 If Replay = True Then
                     ImageCount = 0
                     JPG = False : BMP = False : PNG = False : GIF = False
-                    iii = 0
+                    FolderIndex = 0
                     Call GetImageFile()
                 End If
             End If
@@ -548,7 +548,7 @@ mext:
             ChangeTimer.Start()
             Exit Sub
         End If
-        If iii < 0 Then iii = 0
+        If FolderIndex < 0 Then FolderIndex = 0
         If Ending = True Then frmMain_Closed(sender, e)
         Select Case Frame
             Case "Std"
@@ -682,7 +682,7 @@ mext:
         ChangeTimer.Stop()
         ImageFile = ""
         JPG = False : BMP = False : PNG = False : GIF = False
-        iii = 0
+        FolderIndex = 0
         If First = False Then
             Call GetImageFile()
             Refresh()
@@ -906,16 +906,16 @@ mext:
                 Else
                     Call Timer1_Tick(sender, e)
                 End If
-            ' iii may pass the last entry here; Timer1_Tick wraps it to 0.
+            ' FolderIndex may pass the last entry here; Timer1_Tick wraps it to 0.
             Case Keys.PageUp, Keys.Add
-                iii = iii + 1
+                FolderIndex = FolderIndex + 1
                 Call Timer1_Tick(sender, e)
             Case Keys.PageDown, Keys.Subtract
                 ' Going back from the first entry wraps to the last one.
-                If iii - 1 < 0 Then
-                    iii = UBound(FolderContent)
+                If FolderIndex - 1 < 0 Then
+                    FolderIndex = UBound(FolderContent)
                 Else
-                    iii = iii - 1
+                    FolderIndex = FolderIndex - 1
                 End If
                 Call Timer1_Tick(sender, e)
         End Select
@@ -1050,7 +1050,7 @@ mext:
                             Replay = False
                             ImageCount = 0
                             JPG = False : BMP = False : PNG = False : GIF = False
-                            iii = 0
+                            FolderIndex = 0
                             Call GetImageFile()
                         End If
                         If Finish = True Then
@@ -1060,7 +1060,7 @@ mext:
                     If Replay = True Then
                         ImageCount = 0
                         JPG = False : BMP = False : PNG = False : GIF = False
-                        iii = 0
+                        FolderIndex = 0
                         Call GetImageFile()
                     End If
                 End If
@@ -1407,16 +1407,16 @@ mext:
     End Sub
 
     Private Sub menuGoBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuGoBack.Click
-        If iii - 1 < 0 Then
-            iii = UBound(FolderContent)
+        If FolderIndex - 1 < 0 Then
+            FolderIndex = UBound(FolderContent)
         Else
-            iii = iii - 1
+            FolderIndex = FolderIndex - 1
         End If
         Call Timer1_Tick(sender, e)
     End Sub
 
     Private Sub menuGoNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuGoNext.Click
-        iii = iii + 1
+        FolderIndex = FolderIndex + 1
         Call Timer1_Tick(sender, e)
     End Sub
 
@@ -1491,7 +1491,7 @@ mext:
         SaveSetting("MelsaVel", "WWV", "StartFolderNum", StartFolderNum.ToString)
         SaveSetting("MelsaVel", "WWV", "EndFolderOn", EndFolderOn.ToString)
         ' Saved as EndFolderNum so that the next start can resume at this folder.
-        SaveSetting("MelsaVel", "WWV", "EndFolderNum", iii.ToString)
+        SaveSetting("MelsaVel", "WWV", "EndFolderNum", FolderIndex.ToString)
         End
     End Sub
 

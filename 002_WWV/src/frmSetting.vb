@@ -279,8 +279,8 @@ Public Class frmSetting
         If cboxStartFolder.Checked Then
             StartFolderOn = True
             ' SelectedIndex is -1 when nothing is selected, and that value is stored as is.
-            iii = CheckedListBox1.SelectedIndex
-            StartFolderNum = iii
+            FolderIndex = CheckedListBox1.SelectedIndex
+            StartFolderNum = FolderIndex
         Else
             StartFolderOn = False
         End If
@@ -300,10 +300,10 @@ Public Class frmSetting
     End Sub
 
     Private Sub btnEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnd.Click
-        iii = CheckedListBox1.SelectedIndex
+        FolderIndex = CheckedListBox1.SelectedIndex
         ' The value is clamped so a missing selection stores 0.
-        If iii < 0 Then iii = 0
-        StartFolderNum = iii
+        If FolderIndex < 0 Then FolderIndex = 0
+        StartFolderNum = FolderIndex
 
         ' Ending is set only here; the form closes without saving the dialog's choices.
         Ending = True
