@@ -423,7 +423,7 @@ mext:
     ''' Advances one picture. The timer is stopped first so that dialogs shown during the step
     ''' do not let another tick re-enter, and it is restarted near the end.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeTimer.Tick
+    Private Sub ChangeTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeTimer.Tick
         Dim path As String
         Dim i, j As Integer
 
@@ -587,9 +587,9 @@ mext:
         End Select
         ' Advances to the next picture at once so the new settings take effect.
         If ImageFile <> "" Then
-            Call Timer1_Tick(sender, e)
+            Call ChangeTimer_Tick(sender, e)
         End If
-        ' Set after Timer1_Tick, because the dialog may have changed ChngTimer.
+        ' Set after ChangeTimer_Tick, because the dialog may have changed ChngTimer.
         ChangeTimer.Interval = ChngTimer * 1000
         ChangeTimer.Start()
     End Sub
@@ -904,12 +904,12 @@ mext:
                     Call PutMemo(ImageFile)
                     ChangeTimer.Start()
                 Else
-                    Call Timer1_Tick(sender, e)
+                    Call ChangeTimer_Tick(sender, e)
                 End If
-            ' FolderIndex may pass the last entry here; Timer1_Tick wraps it to 0.
+            ' FolderIndex may pass the last entry here; ChangeTimer_Tick wraps it to 0.
             Case Keys.PageUp, Keys.Add
                 FolderIndex = FolderIndex + 1
-                Call Timer1_Tick(sender, e)
+                Call ChangeTimer_Tick(sender, e)
             Case Keys.PageDown, Keys.Subtract
                 ' Going back from the first entry wraps to the last one.
                 If FolderIndex - 1 < 0 Then
@@ -917,7 +917,7 @@ mext:
                 Else
                     FolderIndex = FolderIndex - 1
                 End If
-                Call Timer1_Tick(sender, e)
+                Call ChangeTimer_Tick(sender, e)
         End Select
         ' Repaints after every key, including keys not handled above.
         Refresh()
@@ -1412,12 +1412,12 @@ mext:
         Else
             FolderIndex = FolderIndex - 1
         End If
-        Call Timer1_Tick(sender, e)
+        Call ChangeTimer_Tick(sender, e)
     End Sub
 
     Private Sub menuGoNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuGoNext.Click
         FolderIndex = FolderIndex + 1
-        Call Timer1_Tick(sender, e)
+        Call ChangeTimer_Tick(sender, e)
     End Sub
 
     ''' <summary>
