@@ -283,9 +283,9 @@ Module Module1
 
 #Region "[スティック]"
 
-    ''' <summary>スティックのサイズ？</summary>
+    ''' <summary>枠付きウィンドウのタイトルバーと枠の高さ</summary>
     Public Const FrameH As Integer = 27
-    ''' <summary>スティックのサイズ？</summary>
+    ''' <summary>枠付きウィンドウの枠の幅</summary>
     Public Const FrameW As Integer = 8
 
     ''' <summary>[スティック] フォーム上に直接スティック枠を表示しサイズを変える時にユーザーが決めたピクチャーボックスのサイズ</summary>

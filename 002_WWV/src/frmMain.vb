@@ -172,13 +172,13 @@ Public Class frmMain
                 Me.ControlBox = False
                 ' Converts the size saved with a border to the borderless layout. Example: a
                 ' saved 350x350 becomes 358 wide and 369 high.
-                Me.Height = Me.Height + 27 - 8
-                Me.Width = Me.Width + 8
+                Me.Height = Me.Height + FrameH - FrameW
+                Me.Width = Me.Width + FrameW
             Case "Frame"
                 Me.FormBorderStyle = FormBorderStyle.None
                 Me.ControlBox = False
-                Me.Height = Me.Height + 27 - 8
-                Me.Width = Me.Width + 8
+                Me.Height = Me.Height + FrameH - FrameW
+                Me.Width = Me.Width + FrameW
                 ' Pixels in FrOutTC become see-through, so the frame's outline shows over the
                 ' desktop.
                 Me.TransparencyKey = FrOutTC
@@ -1143,11 +1143,11 @@ mext:
                             Me.Height = SystemInformation.WorkingArea.Height
                             Select Case Frame
                                 Case "Std"
-                                    ' 27 and 8 are the caption-plus-border height and the
-                                    ' border width this file allows for a bordered window.
+                                    ' FrameH and FrameW (27 and 8) are the caption-plus-border
+                                    ' height and the border width allowed for a bordered window.
                                     ' Example: a working-area height of 1040 and aspectP 0.75
                                     ' give a width of CInt(1013 / 0.75 + 0.5) = 1351.
-                                    Me.Width = CInt((Me.Height - 27) / aspectP + 0.5)
+                                    Me.Width = CInt((Me.Height - FrameH) / aspectP + 0.5)
                                 Case "None", "Frame"
                                     Me.Width = CInt(Me.Height / aspectP + 0.5)
                             End Select
@@ -1159,7 +1159,7 @@ mext:
                             Me.Width = SystemInformation.WorkingArea.Width
                             Select Case Frame
                                 Case "Std"
-                                    Me.Height = CInt((Me.Width - 8) * aspectP + 0.5)
+                                    Me.Height = CInt((Me.Width - FrameW) * aspectP + 0.5)
                                 Case "None", "Frame"
                                     Me.Height = CInt((Me.Width * aspectP) + 0.5)
                             End Select
@@ -1172,8 +1172,8 @@ mext:
                     Case 1
                         Select Case Frame
                             Case "Std"
-                                Me.Height = newH + 27
-                                Me.Width = newW + 8
+                                Me.Height = newH + FrameH
+                                Me.Width = newW + FrameW
                             Case "None", "Frame"
                                 Me.Height = newH
                                 Me.Width = newW
@@ -1189,7 +1189,7 @@ mext:
                                 newW = CInt(newH / aspectP)
                                 Select Case Frame
                                     Case "Std"
-                                        Me.Width = newW + 8
+                                        Me.Width = newW + FrameW
                                     Case "None"
                                         Me.Width = newW
                                     Case "Frame"
@@ -1205,7 +1205,7 @@ mext:
                                 newH = CInt(newW * aspectP)
                                 Select Case Frame
                                     Case "Std"
-                                        Me.Height = newH + 27
+                                        Me.Height = newH + FrameH
                                     Case "None"
                                         Me.Height = newH
                                     Case "Frame"
@@ -1224,14 +1224,14 @@ mext:
                     Select Case SelectStick
                         Case Stick.NoStick
                         Case Stick.Center
-                            Me.Left = CInt(((SystemInformation.WorkingArea.Width - newW - 8) / 2) + 0.5)
-                            Me.Top = CInt(((SystemInformation.WorkingArea.Height - newH - 27) / 2) + 0.5)
+                            Me.Left = CInt(((SystemInformation.WorkingArea.Width - newW - FrameW) / 2) + 0.5)
+                            Me.Top = CInt(((SystemInformation.WorkingArea.Height - newH - FrameH) / 2) + 0.5)
                         Case Stick.UpperLeft
                             Me.Left = 0 : Me.Top = 0
                         Case Stick.UpperRight
                             Select Case Frame
                                 Case "Std"
-                                    Me.Left = SystemInformation.WorkingArea.Width - newW - 8
+                                    Me.Left = SystemInformation.WorkingArea.Width - newW - FrameW
                                     Me.Top = 0
                                 Case "None", "Frame"
                                     Me.Left = SystemInformation.WorkingArea.Width - newW
@@ -1240,8 +1240,8 @@ mext:
                         Case Stick.LowerRight
                             Select Case Frame
                                 Case "Std"
-                                    Me.Left = SystemInformation.WorkingArea.Width - newW - 8
-                                    Me.Top = SystemInformation.WorkingArea.Height - newH - 27
+                                    Me.Left = SystemInformation.WorkingArea.Width - newW - FrameW
+                                    Me.Top = SystemInformation.WorkingArea.Height - newH - FrameH
                                 Case "None", "Frame"
                                     Me.Left = SystemInformation.WorkingArea.Width - newW
                                     Me.Top = SystemInformation.WorkingArea.Height - newH - 8
@@ -1250,7 +1250,7 @@ mext:
                             Select Case Frame
                                 Case "Std"
                                     Me.Left = 0
-                                    Me.Top = SystemInformation.WorkingArea.Height - newH - 27
+                                    Me.Top = SystemInformation.WorkingArea.Height - newH - FrameH
                                 Case "None", "Frame"
                                     Me.Left = 0
                                     Me.Top = SystemInformation.WorkingArea.Height - newH - 8
