@@ -301,9 +301,9 @@ m:
             If Mid(FolderContent(FolderIndex), 1, 1) = "1" Then
                 m = InStr(FolderContent(FolderIndex), vbTab)
                 If m = 0 Then
-                    PicPath = CStr(Mid(FolderContent(FolderIndex), 3, Len(FolderContent(FolderIndex)) - 2))
+                    PicPath = Mid(FolderContent(FolderIndex), 3, Len(FolderContent(FolderIndex)) - 2)
                 Else
-                    PicPath = CStr(Mid(FolderContent(FolderIndex), 3, m - 3))
+                    PicPath = Mid(FolderContent(FolderIndex), 3, m - 3)
                 End If
                 ExtIndex = 0
                 ' ExtIndex 0 to 3 stands for jpg, bmp, png and gif in that order. Callers clear
@@ -444,7 +444,7 @@ mext:
         If j = 0 Then
             path = Mid(FolderContent(FolderIndex), 3, Len(FolderContent(FolderIndex)) - 2)
         Else
-            path = Mid(FolderContent(FolderIndex), 3, CInt(j) - 3)
+            path = Mid(FolderContent(FolderIndex), 3, j - 3)
         End If
         If Mid(FolderContent(FolderIndex), 1, 1) = "0" Or PicPath <> path Then
             ' PicPath & "\" is the sentinel for "this enumeration is finished"; the test below
@@ -535,12 +535,9 @@ mext:
     End Sub
 
     ''' <summary>
-    ''' The timer is stopped while the dialog is open, and Cancel restores it unchanged. sender
-    ''' and e stay Nothing; the methods called with them only pass them on.
+    ''' The timer is stopped while the dialog is open, and Cancel restores it unchanged.
     ''' </summary>
     Private Sub Setting()
-        Dim e As System.EventArgs
-        Dim sender As Object
         Dim frmS As New frmSetting
         ChangeTimer.Stop()
         frmS.ShowDialog()
@@ -549,7 +546,7 @@ mext:
             Exit Sub
         End If
         If FolderIndex < 0 Then FolderIndex = 0
-        If Ending = True Then frmMain_Closed(sender, e)
+        If Ending = True Then frmMain_Closed(Nothing, Nothing)
         Select Case Frame
             Case "Std"
                 Me.FormBorderStyle = FormBorderStyle.Sizable
@@ -587,7 +584,7 @@ mext:
         End Select
         ' Advances to the next picture at once so the new settings take effect.
         If ImageFile <> "" Then
-            Call ChangeTimer_Tick(sender, e)
+            Call ChangeTimer_Tick(Nothing, Nothing)
         End If
         ' Set after ChangeTimer_Tick, because the dialog may have changed ChngTimer.
         ChangeTimer.Interval = ChngTimer * 1000
@@ -653,8 +650,8 @@ mext:
         FrHeightR = CSng(pi2.Y - pi.Y) / CSng(bmps.Height)
         FrLeft = pi.X
         FrTop = pi.Y
-        FrWidth = CInt(pi2.X - pi.X)
-        FrHeight = CInt(pi2.Y - pi.Y)
+        FrWidth = pi2.X - pi.X
+        FrHeight = pi2.Y - pi.Y
         aspectFr = CSng(FrHeight) / CSng(FrWidth)
         ' 999 and 0 still in place means no pixel matched FrInTC, so the whole frame image is
         ' used as the window.
@@ -667,8 +664,8 @@ mext:
             FrHeightR = CSng(pi2.Y - pi.Y) / CSng(bmps.Height)
             FrLeft = pi.X
             FrTop = pi.Y
-            FrWidth = CInt(pi2.X - pi.X)
-            FrHeight = CInt(pi2.Y - pi.Y)
+            FrWidth = pi2.X - pi.X
+            FrHeight = pi2.Y - pi.Y
             aspectFr = CSng(FrHeight) / CSng(FrWidth)
         End If
 
@@ -936,12 +933,11 @@ mext:
     ''' </summary>
     Private Sub MenuItemHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemHelp.Click
         Dim ps As New ProcessStartInfo
-        Dim p As System.Diagnostics.Process
         ps.FileName = (Application.StartupPath & "\WWV.chm").Replace("\"c, IO.Path.DirectorySeparatorChar)
         ps.UseShellExecute = True
         ' Mono's shell start does not reach the desktop's opener, so there the opener is named (also below).
         If Environment.OSVersion.Platform = PlatformID.Unix Then ps.Arguments = """" & ps.FileName & """" : ps.FileName = "xdg-open"
-        p = System.Diagnostics.Process.Start(ps)
+        System.Diagnostics.Process.Start(ps)
 
     End Sub
 
@@ -950,12 +946,11 @@ mext:
     ''' </summary>
     Private Sub menuSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSupport.Click
         Dim ps As New ProcessStartInfo
-        Dim pr As System.Diagnostics.Process
 
         ps.FileName = "http://www.support.example/home.html"
         ps.UseShellExecute = True
         If Environment.OSVersion.Platform = PlatformID.Unix Then ps.Arguments = """" & ps.FileName & """" : ps.FileName = "xdg-open"
-        pr = System.Diagnostics.Process.Start(ps)
+        System.Diagnostics.Process.Start(ps)
     End Sub
 
     Private Sub menuCheckLicence_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuCheckLicence.Click
@@ -983,9 +978,8 @@ mext:
     ''' 120 pixels.
     ''' </summary>
     Protected Overrides Sub OnMouseWheel(ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim i As Integer = e.Delta
-        Me.Width = Me.Width + i
-        Me.Height = Me.Height + i
+        Me.Width = Me.Width + e.Delta
+        Me.Height = Me.Height + e.Delta
         Me.Refresh()
 
     End Sub
@@ -1032,7 +1026,6 @@ mext:
     ''' a running show pauses. Either way it begins drag tracking.
     ''' </summary>
     Protected Overrides Sub OnMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim sender As Object
         If e.Button <> System.Windows.Forms.MouseButtons.Left Then Exit Sub
         If Pause = True Then
             OldImage = False
@@ -1042,7 +1035,7 @@ mext:
                 ImageFile = ""
                 If GetImageFile() = False Then
                     ChangeTimer.Stop()
-                    If Finish = True Then frmMain_Closed(sender, e)
+                    If Finish = True Then frmMain_Closed(Nothing, e)
                     If Ask = True Then
                         Dim frmFin As New frmEnding
                         frmFin.ShowDialog()
@@ -1054,7 +1047,7 @@ mext:
                             Call GetImageFile()
                         End If
                         If Finish = True Then
-                            frmMain_Closed(sender, e)
+                            frmMain_Closed(Nothing, e)
                         End If
                     End If
                     If Replay = True Then
