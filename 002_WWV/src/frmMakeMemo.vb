@@ -37,7 +37,7 @@ Partial Public Class frmMakeMemo
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim BufferString As String
-        Dim BufferLong As Integer
+        Dim index As Integer
         Dim FreeFileNo As Integer
         PicMemo = tboxMemo.Text
         FreeFileNo = FreeFile()
@@ -47,8 +47,8 @@ Partial Public Class frmMakeMemo
         ' empty.
         Memo = tboxMemo.Lines
         If UBound(Memo) >= 0 Then
-            For BufferLong = 0 To UBound(Memo)
-                PrintLine(FreeFileNo, Memo(BufferLong))
+            For index = 0 To UBound(Memo)
+                PrintLine(FreeFileNo, Memo(index))
             Next
         End If
         FileClose(FreeFileNo)

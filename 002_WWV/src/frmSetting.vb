@@ -32,7 +32,7 @@ Public Class frmSetting
         Dim index As Integer
         Dim pos As Integer
         Dim buf As String
-        Dim readMsg As String
+        Dim filePath As String
         Dim folders() As String
 
         If Replay = True Then
@@ -83,18 +83,18 @@ Public Class frmSetting
         ' Directory.GetFiles throws if the folders directory under the startup path does not
         ' exist.
         folders = Directory.GetFiles(Application.StartupPath & "\" & "folders", "*.txt")
-        For Each readMsg In folders
+        For Each filePath In folders
             ' This strips the directory, then the extension. For example, "...\folders\Nature.txt"
             ' gives buf "Nature.txt" and the list entry "Nature".
-            pos = InStrRev(readMsg, "\", , CompareMethod.Binary)
-            buf = Mid(readMsg, pos + 1, Len(readMsg) - pos)
+            pos = InStrRev(filePath, "\", , CompareMethod.Binary)
+            buf = Mid(filePath, pos + 1, Len(filePath) - pos)
             If buf = FolderFile Then FolderNum = index
-            pos = InStrRev(readMsg, ".", , CompareMethod.Binary)
-            readMsg = Mid(readMsg, 1, pos - 1)
+            pos = InStrRev(filePath, ".", , CompareMethod.Binary)
+            filePath = Mid(filePath, 1, pos - 1)
             ' A file named just ".txt" leaves a path ending in "\". It is skipped and does not
             ' advance index, so FolderNum stays aligned with the list.
-            If Strings.Right(readMsg, 1) <> "\" Then
-                lboxFolderFiles.Items.Add(Path.GetFileName(readMsg))
+            If Strings.Right(filePath, 1) <> "\" Then
+                lboxFolderFiles.Items.Add(Path.GetFileName(filePath))
                 If Trial Then
                     Exit For
                 End If
@@ -102,8 +102,8 @@ Public Class frmSetting
             End If
         Next
 
-        If readMsg <> "" Then
-            ' After the loop, readMsg holds the last path found, so a selection is made only when
+        If filePath <> "" Then
+            ' After the loop, filePath holds the last path found, so a selection is made only when
             ' at least one file exists. Selecting raises SelectedIndexChanged, which fills
             ' CheckedListBox1 before the count below is read.
             lboxFolderFiles.SetSelected(FolderNum, True)
@@ -116,7 +116,6 @@ Public Class frmSetting
         ' The frame list is filled from FrDir first, so FrameFile can be matched below.
         DirListBox1_DoubleClick(sender, e)
         For index = 0 To lboxFrame.Items.Count - 1
-            readMsg = CStr(lboxFrame.Items(index))
             If CStr(lboxFrame.Items(index)) = FrameFile Then
                 lboxFrame.SelectedIndex = index
                 Exit For
@@ -402,41 +401,41 @@ Public Class frmSetting
         dlg.Memo = Mid(buf, position + 2, Len(buf) - position - 1)
         dlg.ShowDialog()
         index = CheckedListBox1.SelectedIndex
-        Dim TC As Boolean = CheckedListBox1.GetItemChecked(index)
+        Dim ItemChecked As Boolean = CheckedListBox1.GetItemChecked(index)
         CheckedListBox1.Items.Item(index) = FolderSelected & vbTab & vbTab & dlg.Memo
-        CheckedListBox1.SetItemChecked(index, TC)      ' replacing the item may clear its tick
+        CheckedListBox1.SetItemChecked(index, ItemChecked)      ' replacing the item may clear its tick
 
         UpdateFile()
     End Sub
 
     Private Sub btnUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUp.Click
         Dim index As Integer
-        Dim TC As Boolean
+        Dim ItemChecked As Boolean
         index = CheckedListBox1.SelectedIndex
         If index <= 0 Then Exit Sub
-        TC = CheckedListBox1.GetItemChecked(index)
+        ItemChecked = CheckedListBox1.GetItemChecked(index)
         ' A copy is inserted above, and the original, now shifted to index+1, is removed. Insert
         ' leaves the copy unchecked, so the saved state is reapplied.
         CheckedListBox1.Items.Insert(index - 1, CheckedListBox1.SelectedItem)
         CheckedListBox1.Items.RemoveAt(index + 1)
         CheckedListBox1.SetSelected(index - 1, True)
-        CheckedListBox1.SetItemChecked(index - 1, TC)
+        CheckedListBox1.SetItemChecked(index - 1, ItemChecked)
         UpdateFile()
     End Sub
 
     Private Sub btnDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDown.Click
         Dim index As Integer
         Dim max As Integer
-        Dim TC As Boolean
+        Dim ItemChecked As Boolean
         max = CheckedListBox1.Items.Count
         index = CheckedListBox1.SelectedIndex
         If index >= max - 1 Or index < 0 Then Exit Sub
-        TC = CheckedListBox1.GetItemChecked(index)
+        ItemChecked = CheckedListBox1.GetItemChecked(index)
         ' The copy goes in after the next item, and removing the original moves it to index+1.
         CheckedListBox1.Items.Insert(index + 2, CheckedListBox1.SelectedItem)
         CheckedListBox1.Items.RemoveAt(index)
         CheckedListBox1.SetSelected(index + 1, True)
-        CheckedListBox1.SetItemChecked(index + 1, TC)
+        CheckedListBox1.SetItemChecked(index + 1, ItemChecked)
         UpdateFile()
     End Sub
 
@@ -721,18 +720,18 @@ Public Class frmSetting
 
     Private Sub DirListBox1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DirListBox1.DoubleClick
         lboxFrame.Items.Clear()
-        Dim readMsg As String
-        Dim folders() As String
-        folders = Directory.GetFiles(DirListBox1.Path)
+        Dim filePath As String
+        Dim files() As String
+        files = Directory.GetFiles(DirListBox1.Path)
 
-        For Each readMsg In folders
+        For Each filePath In files
 
             ' Mid from Len-3 takes the last four characters, that is, the extension with its dot.
-            If UCase(Mid(readMsg, Len(readMsg) - 3, 4)) = ".JPG" Or
-                UCase(Mid(readMsg, Len(readMsg) - 3, 4)) = ".BMP" Or
-                UCase(Mid(readMsg, Len(readMsg) - 3, 4)) = ".PNG" Or
-                UCase(Mid(readMsg, Len(readMsg) - 3, 4)) = ".GIF" Then
-                lboxFrame.Items.Add(Path.GetFileName(readMsg))
+            If UCase(Mid(filePath, Len(filePath) - 3, 4)) = ".JPG" Or
+                UCase(Mid(filePath, Len(filePath) - 3, 4)) = ".BMP" Or
+                UCase(Mid(filePath, Len(filePath) - 3, 4)) = ".PNG" Or
+                UCase(Mid(filePath, Len(filePath) - 3, 4)) = ".GIF" Then
+                lboxFrame.Items.Add(Path.GetFileName(filePath))
             End If
         Next
     End Sub
